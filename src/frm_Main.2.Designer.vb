@@ -1,0 +1,56 @@
+Partial Class frm_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents menu_ファイル As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Log As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_終了 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu_スケジュール As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Display_Schedule As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu_設定 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_TC_Settings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu_option As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Manual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_TC_Version As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_PC_Information As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_License As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_LiveUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_Question As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Msg_Timer As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents BGWorker_Log_Display As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Stop_Watch As System.Windows.Forms.Timer
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents BGWorker_LiveUpdate As System.ComponentModel.BackgroundWorker
+    Private WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents slbl_Today As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents slbl_Time As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents slbl_TaskName As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents slbl_Title_Start As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents slbl_StartTime As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents slbl_Title_Alarm As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents slbl_AlarmTime As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents AxWindowsMediaPlayer1 As AxWMPLib.AxWindowsMediaPlayer
+    Friend WithEvents dgv_Task As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_UserID As System.Windows.Forms.Label
+    Friend WithEvents ContextMenu_タスクの追加 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenu_タスクの削除 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenu_削除の取り消し As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu_Task_Cnt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents slbl_Msg As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ContextMenu_Task As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmb_Minutes As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_Interval As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_Time As System.Windows.Forms.ComboBox
+    Friend WithEvents Menu_Schedule_Today As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_DB_Backup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextMenu_MyWatch As System.Windows.Forms.ContextMenuStrip
+End Class
