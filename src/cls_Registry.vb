@@ -153,30 +153,30 @@ Public Class cls_Registry
                 ' With Option Compare Text this compare ignores case. A missing value compares as
                 ' an empty string and gives False.
                 If .regkey.GetValue("is_Startup_TaskClock") = "True" Then
-                    frm_Settings.is_Statup_TaskClock = True
+                    frm_Setting.is_Statup_TaskClock = True
                 Else
-                    frm_Settings.is_Statup_TaskClock = False
+                    frm_Setting.is_Statup_TaskClock = False
                 End If
 
                 If .regkey.GetValue("is_Display_Schedule") = "True" Then
-                    frm_Settings.is_Display_Schedule = True
+                    frm_Setting.is_Display_Schedule = True
                 Else
-                    frm_Settings.is_Display_Schedule = False
+                    frm_Setting.is_Display_Schedule = False
                 End If
 
                 If .regkey.GetValue("is_Create_Shotrcut") = "True" Then
-                    frm_Settings.is_Create_Shortcut = True
+                    frm_Setting.is_Create_Shortcut = True
                 Else
-                    frm_Settings.is_Create_Shortcut = False
+                    frm_Setting.is_Create_Shortcut = False
                 End If
 
                 ' CInt of a missing value gives 0. A non-numeric string throws
                 ' InvalidCastException, which the ArgumentException handler below does not catch.
-                frm_Settings.int_Minimum_Rec_Seconds = CInt(.regkey.GetValue("Minimum_Rec_Seconds"))
+                frm_Setting.int_Minimum_Rec_Seconds = CInt(.regkey.GetValue("Minimum_Rec_Seconds"))
 
-                frm_Settings.int_Log_Delete_Days = CInt(.regkey.GetValue("Log_Delete_Days"))
+                frm_Setting.int_Log_Delete_Days = CInt(.regkey.GetValue("Log_Delete_Days"))
 
-                frm_Settings.str_Alarm_File = CStr(.regkey.GetValue("Alarm_File"))
+                frm_Setting.str_Alarm_File = CStr(.regkey.GetValue("Alarm_File"))
 
                 int_Main_Location_X = CInt(.regkey.GetValue("Main_Location_X"))
                 int_Main_Location_Y = CInt(.regkey.GetValue("Main_Location_Y"))

@@ -526,4 +526,33 @@ Partial Public Class frm_Main
 
     End Sub
 
+    Private Sub prc_TaskID_Duplicate_Check()
+        ' 他の行と同じ TaskID は登録できない
+        For i = 0 To dgv_Task.RowCount - 1
+            If i <> dgv_myRow AndAlso dgv_Task("TaskID", i).Value = dgv_Task("TaskID", dgv_myRow).Value Then
+                is_Error_Exist = True
+                MessageBox.Show("TaskID 「" & dgv_Task("TaskID", dgv_myRow).Value & "」 は既に使われています。" & vbCr & "別の TaskID を入力してください。", "Task Clock")
+                dgv_Task("TaskID", dgv_myRow).Style.BackColor = Color.Yellow
+                dgv_Task.ClearSelection()       ' セルの選択を解除
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub prc_Reset_Error_Color()
+        ' チェックで黄色にしたセルを行の色（ID 列の色）に戻す
+        For i = 0 To dgv_Task.Columns.Count - 1
+            If dgv_Task(i, dgv_myRow).Style.BackColor = Color.Yellow Then
+                dgv_Task(i, dgv_myRow).Style.BackColor = dgv_Task("ID", dgv_myRow).Style.BackColor
+            End If
+        Next
+    End Sub
+
+    Private Sub prc_MAX_ID_取得()
+        int_Max_ID = 0
+        For i = 0 To dgv_Task.RowCount - 1
+            If Val(dgv_Task("ID", i).Value & "") > int_Max_ID Then int_Max_ID = Val(dgv_Task("ID", i).Value & "")
+        Next
+    End Sub
+
 End Class    '  frm_Main

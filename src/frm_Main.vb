@@ -134,4 +134,139 @@ Partial Public Class frm_Main
 
     Dim Log_Elapsed_Days As Integer
 
+    Public bln_Minimum_Rec As Boolean         ' 最小記録時間に満たないタスクは記録しない
+    Public int_Minimum_Rec_Seconds As Integer ' 最小記録時間（秒）
+    Public bln_Log_Delete_Yes As Boolean      ' 古いログを終了時に自動削除する
+    Public int_Elapse_Days As Integer         ' 自動削除の基準日数
+    Public str_Alarm_File As String           ' アラーム用サウンドファイル
+
+    '-------------------------------- 起動 ----------------------------------------------------
+
+    Private Sub frm_Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        cls_Registry.prc_Set_Registry()         ' 初回はレジストリの既定値を作成
+        cls_Registry.prc_Get_Registry()         ' ウィンドウ位置とタイトル
+
+        prc_DB_Connect_Open()
+        prc_TC_User_Select()
+        prc_TC_Setting_Select()
+        prc_TC_Task_Select()
+        prc_dgv_Task_Fill()
+        cmb_Minutes.Visible = False             ' アラーム選択はクリックしたセルの上に出す
+        cmb_Time.Visible = False
+        cmb_Interval.Visible = False
+        Timer1_Tick(Nothing, Nothing)           ' 時計をすぐに表示
+    End Sub
+
+    Public Sub prc_DB_Connect_Open()
+        If db_Connect Is Nothing Then
+            db_Connect = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=TC_DB.accdb")
+        End If
+        If db_Connect.State = ConnectionState.Closed Then db_Connect.Open()
+    End Sub
+
+    Private Sub prc_TC_User_Select()
+        db_Com = New OleDbCommand("SELECT UserID, UserName FROM TC_User", db_Connect)
+        db_Read = db_Com.ExecuteReader
+        If db_Read.Read Then
+            str_UserID = db_Read.GetString(0)
+            str_UserName = db_Read.GetString(1)
+        End If
+        db_Read.Close()
+        lbl_UserID.Text = str_UserID
+    End Sub
+
+    ' ユーザーの TC_Setting を各フォームが参照する値に読み込む
+    Private Sub prc_TC_Setting_Select()
+        db_Com = New OleDbCommand("SELECT Set_Name, Set_YesNo, Set_Integer1, Set_Text1 FROM TC_Setting WHERE UserID = ?", db_Connect)
+        db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = str_UserID
+        db_Read = db_Com.ExecuteReader
+        While db_Read.Read
+            Select Case db_Read.GetString(0)
+                Case "Minimum_Rec"
+                    bln_Minimum_Rec = db_Read.GetString(1) <> "0"
+                    int_Minimum_Rec_Seconds = CInt(db_Read.GetValue(2))
+                Case "Log_Delete"
+                    bln_Log_Delete_Yes = db_Read.GetString(1) <> "0"
+                    int_Elapse_Days = CInt(db_Read.GetValue(2))
+                Case "Alarm_File"
+                    str_Alarm_File = db_Read.GetString(3)
+                    If str_Alarm_File = "" Then str_Alarm_File = "TC_Ringin.wav"
+            End Select
+        End While
+        db_Read.Close()
+    End Sub
+
+    Public Sub prc_TC_Task_Select()
+        str_SQL = "SELECT * FROM TC_Task WHERE UserID = ? ORDER BY ID"
+        dAdp = New OleDbDataAdapter(str_SQL, db_Connect)
+        dAdp.SelectCommand.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = str_UserID
+        dSet = New DataSet
+        dAdp.Fill(dSet, "TC_Task")
+        dTable = dSet.Tables("TC_Task")
+    End Sub
+
+    ' タスク一覧を dgv_Task に表示（列は初回のみ作成）
+    Public Sub prc_dgv_Task_Fill()
+        is_RowStateChanged_Ignore = True
+        If dgv_Task.Columns.Count = 0 Then
+            Dim col_Name() As String = {"ID", "UserID", "MyWatch", "TaskID", "TaskName", "Elapse", "Alarm_Minutes", "Alarm_Time", "Alarm_Interval", "Comment", "Status"}
+            Dim col_Header() As String = {"ID", "UserID", "計測", "コード", "タスク名", "経過時間", "何分後", "時刻", "間隔(分)", "コメント", "状態"}
+            For i = 0 To col_Name.Length - 1
+                dgv_Task.Columns.Add(col_Name(i), col_Header(i))
+                dgv_Task.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
+            Next
+            dgv_Task.Columns("ID").Visible = False
+            dgv_Task.Columns("UserID").Visible = False
+            dgv_Task.Columns("MyWatch").ReadOnly = True
+            dgv_Task.Columns("TaskName").Width = 180
+            dgv_Task.Columns("Comment").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        End If
+
+        For Each dRow In dTable.Rows
+            Dim i As Integer = dgv_Task.Rows.Add()
+            dgv_Task("ID", i).Value = dRow("ID")
+            dgv_Task("UserID", i).Value = dRow("UserID")
+            dgv_Task("MyWatch", i).Value = "▶"
+            dgv_Task("TaskID", i).Value = dRow("TaskID")
+            dgv_Task("TaskName", i).Value = dRow("TaskName")
+            dgv_Task("Elapse", i).Value = ""
+            dgv_Task("Alarm_Minutes", i).Value = dRow("Alarm")
+            If IsDBNull(dRow("AlarmTime_HH")) OrElse dRow("AlarmTime_HH") = "" Then
+                dgv_Task("Alarm_Time", i).Value = ""
+            Else
+                dgv_Task("Alarm_Time", i).Value = dRow("AlarmTime_HH") & ":" & dRow("AlarmTime_mm")
+            End If
+            dgv_Task("Alarm_Interval", i).Value = dRow("Alarm_Interval")
+            dgv_Task("Comment", i).Value = dRow("Comment")
+            dgv_Task("Status", i).Value = String.Empty
+            dgv_Task("Elapse", i).ReadOnly = True
+            dgv_Task("Status", i).ReadOnly = True
+            dgv_Task("Elapse", i).Style.BackColor = Color.Gainsboro
+            dgv_Task("Status", i).Style.BackColor = Color.Gainsboro
+        Next
+        prc_Task_Zero_Protect()
+        menu_Task_Cnt.Text = "タスク数 = " & dgv_Task.RowCount.ToString
+        dgv_Task.ClearSelection()
+        is_RowStateChanged_Ignore = False
+    End Sub
+
+    ' dbNull値保護：空のセルを "" にする
+    Private Sub prc_Task_Zero_Protect()
+        For Each row As DataGridViewRow In dgv_Task.Rows
+            For Each cell As DataGridViewCell In row.Cells
+                If cell.Value Is Nothing OrElse IsDBNull(cell.Value) Then cell.Value = ""
+            Next
+        Next
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        slbl_Today.Text = Date.Now.ToShortDateString
+        slbl_Time.Text = Format(Date.Now, "HH:mm:ss")
+    End Sub
+
+    Private Sub Menu_Log_Click(sender As Object, e As EventArgs) Handles Menu_Log.Click
+        frm_Log_Display.Show()
+        frm_Log_Display.Activate()
+    End Sub
+
 End Class

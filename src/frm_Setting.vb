@@ -32,6 +32,14 @@ Public Class frm_Setting
     Dim bln_Error_Exist As Boolean
     Public bln_Setting_終了する As Boolean = False
 
+    ' レジストリの設定値（cls_Registry.prc_Get_Registry が設定する）
+    Public is_Statup_TaskClock As Boolean
+    Public is_Display_Schedule As Boolean
+    Public is_Create_Shortcut As Boolean
+    Public int_Minimum_Rec_Seconds As Integer
+    Public int_Log_Delete_Days As Integer
+    Public str_Alarm_File As String
+
     Public Sub frm_Setting_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         str_SQL = "Select * From TC_Setting Where UserID = ? "

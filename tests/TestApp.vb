@@ -1,0 +1,92 @@
+Imports System.IO
+Imports System.Threading
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Starts the program as its user does, on one UI thread shared by all tests, on a fresh database
+' made from TC_DB.sql and a fresh registry key; answers its message boxes and reads the database.
+Public Module TestApp
+    Private ui_Thread As Thread
+    Private ui_Control As Control
+    Public ReadOnly Messages As New List(Of String)     ' the texts of the boxes answered
+
+    Public Sub RunUI(test As Action)
+        If ui_Thread Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            ui_Thread = New Thread(Sub()
+                                       ui_Control = New Control
+                                       ui_Control.CreateControl()
+                                       ready.Set()
+                                       Application.Run()
+                                   End Sub) With {.IsBackground = True}
+            ui_Thread.Start()
+            ready.WaitOne()
+        End If
+        Dim err As Exception = Nothing
+        ui_Control.Invoke(Sub()
+                              Try
+                                  test()
+                              Catch ex As Exception
+                                  err = ex
+                              End Try
+                          End Sub)
+        If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+
+    ' The start command: the program's folder with TC_DB.accdb made from TC_DB.sql (and the
+    ' test's own rows), then frm_Main as the main form.
+    Public Function StartApp(Optional sql As String = "") As frm_Main
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        For Each p In GetType(Global.TaskClock.My.MyProject.MyForms).GetProperties()
+            p.SetValue(Global.TaskClock.My.MyProject.Forms, Nothing)
+        Next
+        Messages.Clear()
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "tc_" & Guid.NewGuid().ToString("N"))).FullName
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\TC", False)
+        SQLite_NonQuery(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TC_DB.sql")) & sql)
+        Dim main As frm_Main = Global.TaskClock.My.MyProject.Forms.frm_Main
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    Public Sub SQLite_NonQuery(sql As String)
+        Using con As New SqliteConnection("Data Source=TC_DB.accdb;Version=3")
+            con.Open()
+            Using cmd As New SqliteCommand(sql, con)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Public Function Query(sql As String) As DataTable
+        Dim table As New DataTable
+        Using con As New SqliteConnection("Data Source=TC_DB.accdb;Version=3")
+            Call New SqliteDataAdapter(sql, con).Fill(table)
+        End Using
+        Return table
+    End Function
+
+    ' Answers the next modal boxes with these buttons, one each, in order.
+    Public Sub Answer(ParamArray buttons() As String)
+        Dim queue As New Queue(Of String)(buttons)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If queue.Count = 0 OrElse Not box.Modal Then Continue For
+                    Dim button = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = queue.Peek())
+                    If button Is Nothing Then Continue For
+                    queue.Dequeue()
+                    Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Messages.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
+                    button.PerformClick()
+                Next
+                If queue.Count = 0 Then timer.Dispose()
+            End Sub
+        timer.Start()
+    End Sub
+End Module
