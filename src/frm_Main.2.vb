@@ -300,7 +300,7 @@ Partial Public Class frm_Main
 
     '-------------------------------- コンテキストメニューイベント ----------------------------------------------------
 
-    Private Sub ContextMenu_Task_Opened()
+    Private Sub ContextMenu_Task_Opened() Handles ContextMenu_Task.Opened
         ' タスクのステータスに応じたメニュー項目の有効設定
 
         If dgv_Task("MyWatch", dgv_myRow).Value = "■" Then

@@ -269,4 +269,151 @@ Partial Public Class frm_Main
         frm_Log_Display.Activate()
     End Sub
 
+    '-------------------------------- タスク一覧のクリック ----------------------------------------------------
+
+    Private Sub dgv_Task_MouseClick(sender As Object, e As MouseEventArgs) Handles dgv_Task.MouseClick
+        HTI = dgv_Task.HitTest(e.X, e.Y)
+        If HTI.Type <> DataGridViewHitTestType.Cell Then Exit Sub
+        If is_ComboBox_Visible Then prc_ComboBox_Hide()
+
+        Select Case dgv_Task.Columns(HTI.ColumnIndex).Name
+            Case "TaskID", "TaskName"
+                If e.Button = MouseButtons.Right Then   ' 右クリックでタスクの追加・削除
+                    dgv_Task.CurrentCell = dgv_Task(HTI.ColumnIndex, HTI.RowIndex)
+                    dgv_myRow = HTI.RowIndex
+                    clickPoint = New Point(e.X, e.Y)
+                    ContextMenu_Task.Show(dgv_Task, clickPoint)
+                End If
+            Case "Alarm_Minutes"
+                prc_ComboBox_Show(cmb_Minutes, e)
+            Case "Alarm_Time"
+                prc_Get_Near_Time()
+                If prc_ComboBox_Show(cmb_Time, e) AndAlso cmb_Time.SelectedIndex <> cmb_Time_Index Then
+                    is_Key_UpDown = True                ' 項目の設定ではセルに書き込まない
+                    cmb_Time.SelectedIndex = cmb_Time_Index
+                End If
+            Case "Alarm_Interval"
+                prc_ComboBox_Show(cmb_Interval, e)
+        End Select
+    End Sub
+
+    ' 入力可能な行のアラームセルの上にコンボボックスを表示する
+    Private Function prc_ComboBox_Show(cmb As ComboBox, e As MouseEventArgs) As Boolean
+        If e.Button <> MouseButtons.Left OrElse dgv_Task.Rows(HTI.RowIndex).ReadOnly Then Return False
+        dgv_myRow = HTI.RowIndex
+        dgv_myCol = HTI.ColumnIndex
+        str_Enter = dgv_Task(dgv_myCol, dgv_myRow).Value
+        Dim rect As Rectangle = dgv_Task.GetCellDisplayRectangle(dgv_myCol, dgv_myRow, False)
+        cmb.Location = New Point(dgv_Task.Left + rect.X, dgv_Task.Top + rect.Y)
+        cmb.Width = rect.Width
+        cmb.Visible = True
+        cmb.BringToFront()
+        cmb.Focus()
+        is_ComboBox_Visible = True
+        Return True
+    End Function
+
+    Private Sub prc_ComboBox_Hide()
+        cmb_Minutes.Visible = False
+        cmb_Time.Visible = False
+        cmb_Interval.Visible = False
+        is_ComboBox_Visible = False
+    End Sub
+
+    '-------------------------------- 保存・終了 ----------------------------------------------------
+
+    ' 追加・修正・削除の行を TC_Task に保存する（チェックで誤りのある行はそのまま残す）
+    Private Function prc_TC_Task_Save() As Boolean
+        Dim is_Save_Error As Boolean = False
+        For i = dgv_Task.RowCount - 1 To 0 Step -1
+            dgv_myRow = i
+            Select Case dgv_Task("Status", i).Value
+                Case "追加", "修正"
+                    is_Error_Exist = False
+                    prc_TaskID_check(i)
+                    If is_Error_Exist = False Then prc_TaskID_Duplicate_Check()
+                    prc_TaskName_Check(i)
+                    prc_Alarm_Time_Check(i)
+                    prc_Alarm_関連_Check(i)
+                    If is_Error_Exist Then
+                        is_Save_Error = True
+                        Continue For
+                    End If
+
+                    str_TaskID = dgv_Task("TaskID", i).Value
+                    str_TaskName = dgv_Task("TaskName", i).Value
+                    str_Alarm = dgv_Task("Alarm_Minutes", i).Value
+                    str_AlarmTime_HH = Strings.Left(dgv_Task("Alarm_Time", i).Value, 2)
+                    str_AlarmTime_mm = Mid(dgv_Task("Alarm_Time", i).Value, 4, 2)
+                    str_Comment = dgv_Task("Comment", i).Value
+                    If dgv_Task("Status", i).Value = "追加" Then
+                        db_Com = New OleDbCommand("INSERT INTO TC_Task (TaskID, TaskName, Alarm, AlarmTime_HH, AlarmTime_mm, Alarm_Interval, Comment, ID, UserID, Display) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", db_Connect)
+                    Else
+                        db_Com = New OleDbCommand("UPDATE TC_Task SET TaskID = ?, TaskName = ?, Alarm = ?, AlarmTime_HH = ?, AlarmTime_mm = ?, Alarm_Interval = ?, Comment = ? WHERE ID = ?", db_Connect)
+                    End If
+                    db_Com.Parameters.Add("@TaskID", OleDbType.WChar, 6).Value = str_TaskID
+                    db_Com.Parameters.Add("@TaskName", OleDbType.WChar, 255).Value = str_TaskName
+                    db_Com.Parameters.Add("@Alarm", OleDbType.WChar, 10).Value = str_Alarm
+                    db_Com.Parameters.Add("@AlarmTime_HH", OleDbType.WChar, 2).Value = str_AlarmTime_HH
+                    db_Com.Parameters.Add("@AlarmTime_mm", OleDbType.WChar, 2).Value = str_AlarmTime_mm
+                    db_Com.Parameters.Add("@Alarm_Interval", OleDbType.WChar, 2).Value = dgv_Task("Alarm_Interval", i).Value
+                    db_Com.Parameters.Add("@Comment", OleDbType.WChar, 255).Value = str_Comment
+                    db_Com.Parameters.Add("@ID", OleDbType.Integer).Value = CInt(dgv_Task("ID", i).Value)
+                    If dgv_Task("Status", i).Value = "追加" Then
+                        db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = str_UserID
+                        db_Com.Parameters.Add("@Display", OleDbType.Integer).Value = 1
+                    End If
+                    db_Com.ExecuteNonQuery()
+                    dgv_Task("Status", i).Value = String.Empty
+                Case "削除"
+                    db_Com = New OleDbCommand("DELETE FROM TC_Task WHERE ID = ?", db_Connect)
+                    db_Com.Parameters.Add("@ID", OleDbType.Integer).Value = CInt(dgv_Task("ID", i).Value)
+                    db_Com.ExecuteNonQuery()
+                    is_RowStateChanged_Ignore = True
+                    dgv_Task.Rows.RemoveAt(i)
+                    is_RowStateChanged_Ignore = False
+            End Select
+        Next
+        Return Not is_Save_Error
+    End Function
+
+    ' 基準日数より古いログを削除する
+    Private Sub prc_Log_Delete()
+        str_Delete_Date = Format(Date.Now.AddDays(-int_Elapse_Days), "yyyy/MM/dd")
+        db_Com = New OleDbCommand("DELETE FROM TC_Log WHERE UserID = ? AND StartDate < ?", db_Connect)
+        db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = str_UserID
+        db_Com.Parameters.Add("@StartDate", OleDbType.WChar, 10).Value = str_Delete_Date
+        int_Delete_Cnt = db_Com.ExecuteNonQuery()
+        Debug.WriteLine("ログ削除件数 = " & int_Delete_Cnt.ToString)
+    End Sub
+
+    Private Sub Menu_終了_Click(sender As Object, e As EventArgs) Handles Menu_終了.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frm_Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not prc_TC_Task_Save() Then         ' 誤りのある行を直せるよう終了しない
+            e.Cancel = True
+            Exit Sub
+        End If
+        If bln_Log_Delete_Yes Then prc_Log_Delete()
+
+        ' ウィンドウの位置と大きさをレジストリへ
+        If Me.WindowState = FormWindowState.Normal Then
+            cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, True)
+            cls_Registry.regkey.SetValue("Main_Location_X", Me.Location.X.ToString())
+            cls_Registry.regkey.SetValue("Main_Location_Y", Me.Location.Y.ToString())
+            cls_Registry.regkey.SetValue("Main_Size_W", Me.Size.Width.ToString())
+            cls_Registry.regkey.SetValue("Main_Size_H", Me.Size.Height.ToString())
+            cls_Registry.regkey.Close()
+        End If
+        db_Connect.Close()
+    End Sub
+
+    Private Sub NotifyIcon1_MouseClick(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseClick
+        Me.Visible = True
+        Me.WindowState = FormWindowState.Normal
+        Me.Activate()
+    End Sub
+
 End Class

@@ -37,6 +37,14 @@ Public Module TestApp
     ' The start command: the program's folder with TC_DB.accdb made from TC_DB.sql (and the
     ' test's own rows), then frm_Main as the main form.
     Public Function StartApp(Optional sql As String = "") As frm_Main
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "tc_" & Guid.NewGuid().ToString("N"))).FullName
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\TC", False)
+        SQLite_NonQuery(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TC_DB.sql")) & sql)
+        Return Restart()
+    End Function
+
+    ' A new start on the same database and registry.
+    Public Function Restart() As frm_Main
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
@@ -44,9 +52,6 @@ Public Module TestApp
             p.SetValue(Global.TaskClock.My.MyProject.Forms, Nothing)
         Next
         Messages.Clear()
-        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "tc_" & Guid.NewGuid().ToString("N"))).FullName
-        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\TC", False)
-        SQLite_NonQuery(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TC_DB.sql")) & sql)
         Dim main As frm_Main = Global.TaskClock.My.MyProject.Forms.frm_Main
         main.Show()
         Application.DoEvents()
@@ -69,6 +74,21 @@ Public Module TestApp
         End Using
         Return table
     End Function
+
+    ' A mouse click on a cell of a grid, raised as the control raises it.
+    Public Sub ClickCell(grid As DataGridView, column As String, row As Integer, Optional button As MouseButtons = MouseButtons.Left)
+        grid.FirstDisplayedScrollingColumnIndex = grid.Columns(column).Index
+        Dim rect = grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False)
+        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(grid, {New MouseEventArgs(button, 1, rect.X + 5, rect.Y + 5, 0)})
+    End Sub
+
+    ' Types a value into a cell and leaves it, as the user does.
+    Public Sub EditCell(grid As DataGridView, column As String, row As Integer, value As String)
+        grid.CurrentCell = grid(column, row)
+        grid.CurrentCell.Value = value
+        grid.CurrentCell = grid(If(column = "TaskName", "TaskID", "TaskName"), row)
+    End Sub
 
     ' Answers the next modal boxes with these buttons, one each, in order.
     Public Sub Answer(ParamArray buttons() As String)
