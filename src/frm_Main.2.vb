@@ -434,10 +434,11 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub ContextMenu_MyWatch_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenu_MyWatch.Opening
-
+        ContextMenu_Watch_Pause.Enabled = (dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Value = "■")
+        ContextMenu_Watch_Resume.Enabled = (dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Value = "△")
     End Sub
 
-    Private Sub ContextMenu_Watch_Pause_Click(sender As Object, e As EventArgs)
+    Private Sub ContextMenu_Watch_Pause_Click(sender As Object, e As EventArgs) Handles ContextMenu_Watch_Pause.Click
         dt_Pause_DateTime = DateTime.Now ' 中断時刻
         ' is_Running stays True while paused, so inserts and deletes still shift the timed row's
         ' index.
@@ -448,9 +449,10 @@ Partial Public Class frm_Main
         dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Style.BackColor = Color.Black
     End Sub
 
-    Private Sub ContextMenu_Watch_Restart_Click(sender As Object, e As EventArgs)
+    Private Sub ContextMenu_Watch_Restart_Click(sender As Object, e As EventArgs) Handles ContextMenu_Watch_Resume.Click
 
         dt_Resume_DateTime = DateTime.Now   ' 再開時刻
+        lng_Pause_Seconds += DateDiff(DateInterval.Second, dt_Pause_DateTime, dt_Resume_DateTime)
         is_Running = True
 
         dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Value = "■"

@@ -139,6 +139,7 @@ Partial Public Class frm_Main
     Public bln_Log_Delete_Yes As Boolean      ' 古いログを終了時に自動削除する
     Public int_Elapse_Days As Integer         ' 自動削除の基準日数
     Public str_Alarm_File As String           ' アラーム用サウンドファイル
+    Dim lng_Pause_Seconds As Long             ' 一時停止していた秒数（経過時間に含めない）
 
     '-------------------------------- 起動 ----------------------------------------------------
 
@@ -262,6 +263,108 @@ Partial Public Class frm_Main
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         slbl_Today.Text = Date.Now.ToShortDateString
         slbl_Time.Text = Format(Date.Now, "HH:mm:ss")
+
+        ' アラーム：計測中のタスクのアラーム時刻になった
+        If is_Running AndAlso is_Continue_Alarm AndAlso DateTime.Now >= dt_AlarmTime Then
+            AxWindowsMediaPlayer1.settings.setMode("loop", True)
+            AxWindowsMediaPlayer1.URL = str_Alarm_File
+            frm_Alarm.Show()
+            If ts_Interval_mm > TimeSpan.Zero Then      ' 間隔の指定があれば次のアラーム
+                dt_AlarmTime = dt_AlarmTime + ts_Interval_mm
+                slbl_AlarmTime.Text = Format(dt_AlarmTime, "HH:mm:ss")
+            Else
+                is_Continue_Alarm = False
+            End If
+        End If
+    End Sub
+
+    '-------------------------------- ストップウォッチ ----------------------------------------------------
+
+    Private Sub prc_MyWatch_Click(e As MouseEventArgs)
+        dgv_myRow = HTI.RowIndex
+        If e.Button = MouseButtons.Right Then          ' 計測中のタスクは一時停止・再開
+            If is_Running AndAlso dgv_myRow = dgv_MyWatch_Clicked_Row Then ContextMenu_MyWatch.Show(dgv_Task, New Point(e.X, e.Y))
+            Exit Sub
+        End If
+        If dgv_Task("Status", dgv_myRow).Value = "削除" Then Exit Sub
+
+        If dgv_Task("MyWatch", dgv_myRow).Value = "▶" Then
+            If is_Running Then prc_Watch_Stop() ' 別のタスクを計測中なら先に止める
+            prc_Watch_Start()
+        Else
+            prc_Watch_Stop()
+        End If
+    End Sub
+
+    Private Sub prc_Watch_Start()
+        dt_Start_DateTime = DateTime.Now
+        lng_Pause_Seconds = 0
+        dgv_MyWatch_Clicked_Row = dgv_myRow
+        int_Prior_Row = dgv_myRow
+        dgv_Task("MyWatch", dgv_myRow).Value = "■"
+        dgv_Task("MyWatch", dgv_myRow).Style.BackColor = Color.Red
+        slbl_TaskName.Text = dgv_Task("TaskName", dgv_myRow).Value
+        slbl_StartTime.Text = Format(dt_Start_DateTime, "HH:mm:ss")
+
+        ' アラーム時刻：何分後、または時刻（HH:mm）
+        is_Continue_Alarm = True
+        If dgv_Task("Alarm_Minutes", dgv_myRow).Value <> "" Then
+            dt_AlarmTime = dt_Start_DateTime.AddMinutes(Val(dgv_Task("Alarm_Minutes", dgv_myRow).Value))
+        ElseIf dgv_Task("Alarm_Time", dgv_myRow).Value <> "" Then
+            dt_AlarmTime = DateTime.Parse(dt_Start_DateTime.ToShortDateString & " " & dgv_Task("Alarm_Time", dgv_myRow).Value)
+        Else
+            is_Continue_Alarm = False
+        End If
+        ts_Interval_mm = TimeSpan.FromMinutes(Val(dgv_Task("Alarm_Interval", dgv_myRow).Value))
+        slbl_AlarmTime.Text = If(is_Continue_Alarm, Format(dt_AlarmTime, "HH:mm:ss"), "")
+
+        dgv_Task("Elapse", dgv_myRow).Value = "00:00:00"
+        Stop_Watch.Start()
+        is_Running = True
+    End Sub
+
+    Private Sub prc_Watch_Stop()
+        dt_Stop_DateTime = DateTime.Now
+        Stop_Watch.Stop()
+        If dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Value = "△" Then   ' 一時停止中に止めた
+            lng_Pause_Seconds += DateDiff(DateInterval.Second, dt_Pause_DateTime, dt_Stop_DateTime)
+        End If
+        prc_Elapse_Set(dt_Stop_DateTime)
+        dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Value = "▶"
+        dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Style.BackColor = dgv_Task("ID", dgv_MyWatch_Clicked_Row).Style.BackColor
+        is_Running = False
+        is_Continue_Alarm = False
+
+        ' 最小記録時間に満たないタスクは記録しない
+        If bln_Minimum_Rec AndAlso int_Elapse_Seconds < int_Minimum_Rec_Seconds Then Exit Sub
+
+        str_SQL = "INSERT INTO TC_Log (UserID, Target, TaskID, TaskName, StartDate, StartTime, StopDate, StopTime, Elapse, Comment) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+        db_Com = New OleDbCommand(str_SQL, db_Connect)
+        db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = str_UserID
+        db_Com.Parameters.Add("@Target", OleDbType.WChar, 10).Value = ""
+        db_Com.Parameters.Add("@TaskID", OleDbType.WChar, 6).Value = dgv_Task("TaskID", dgv_MyWatch_Clicked_Row).Value
+        db_Com.Parameters.Add("@TaskName", OleDbType.WChar, 255).Value = dgv_Task("TaskName", dgv_MyWatch_Clicked_Row).Value
+        db_Com.Parameters.Add("@StartDate", OleDbType.WChar, 10).Value = Format(dt_Start_DateTime, "yyyy/MM/dd")
+        db_Com.Parameters.Add("@StartTime", OleDbType.WChar, 10).Value = Format(dt_Start_DateTime, "HH:mm:ss")
+        db_Com.Parameters.Add("@StopDate", OleDbType.WChar, 10).Value = Format(dt_Stop_DateTime, "yyyy/MM/dd")
+        db_Com.Parameters.Add("@StopTime", OleDbType.WChar, 10).Value = Format(dt_Stop_DateTime, "HH:mm:ss")
+        db_Com.Parameters.Add("@Elapse", OleDbType.WChar, 12).Value = str_Elapse
+        db_Com.Parameters.Add("@Comment", OleDbType.WChar, 255).Value = dgv_Task("Comment", dgv_MyWatch_Clicked_Row).Value
+        db_Com.ExecuteNonQuery()
+    End Sub
+
+    ' 開始から dt_Until までの秒数から一時停止を除き、hh:mm:ss にして経過時間のセルへ
+    Private Sub prc_Elapse_Set(dt_Until As DateTime)
+        int_Elapse_Seconds = DateDiff(DateInterval.Second, dt_Start_DateTime, dt_Until) - lng_Pause_Seconds
+        int_hh = int_Elapse_Seconds \ 3600
+        int_mm = (int_Elapse_Seconds Mod 3600) \ 60
+        int_ss = int_Elapse_Seconds Mod 60
+        str_Elapse = Format(int_hh, "00") & ":" & Format(int_mm, "00") & ":" & Format(int_ss, "00")
+        dgv_Task("Elapse", dgv_MyWatch_Clicked_Row).Value = str_Elapse
+    End Sub
+
+    Private Sub Stop_Watch_Tick(sender As Object, e As EventArgs) Handles Stop_Watch.Tick
+        If dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Value = "■" Then prc_Elapse_Set(DateTime.Now)
     End Sub
 
     Private Sub Menu_Log_Click(sender As Object, e As EventArgs) Handles Menu_Log.Click
@@ -284,6 +387,8 @@ Partial Public Class frm_Main
                     clickPoint = New Point(e.X, e.Y)
                     ContextMenu_Task.Show(dgv_Task, clickPoint)
                 End If
+            Case "MyWatch"
+                prc_MyWatch_Click(e)
             Case "Alarm_Minutes"
                 prc_ComboBox_Show(cmb_Minutes, e)
             Case "Alarm_Time"
@@ -392,6 +497,7 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub frm_Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If is_Running Then prc_Watch_Stop()     ' 計測中のタスクを止めて記録する
         If Not prc_TC_Task_Save() Then         ' 誤りのある行を直せるよう終了しない
             e.Cancel = True
             Exit Sub

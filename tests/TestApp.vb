@@ -75,6 +75,15 @@ Public Module TestApp
         Return table
     End Function
 
+    ' Lets the program run (its timers tick) for a while.
+    Public Sub Wait(milliseconds As Integer)
+        Dim until = Date.Now.AddMilliseconds(milliseconds)
+        While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
     ' A mouse click on a cell of a grid, raised as the control raises it.
     Public Sub ClickCell(grid As DataGridView, column As String, row As Integer, Optional button As MouseButtons = MouseButtons.Left)
         grid.FirstDisplayedScrollingColumnIndex = grid.Columns(column).Index
