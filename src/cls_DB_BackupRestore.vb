@@ -20,7 +20,7 @@ Public Class cls_DB_BackupRestore
                 'ダイアログを表示する
                 If .FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
                     file1 = .FolderBrowserDialog1.SelectedPath & "\TC_DB.accdb"
-                    file2 = "C:\TaskClock\" & "TC_DB.accdb"
+                    file2 = CurDir() & "\" & "TC_DB.accdb"
                     cls_Registry.str_BackupPath = .FolderBrowserDialog1.SelectedPath
                     ' File.Copy without the overwrite flag throws if the target exists, so an
                     ' earlier backup in the same folder is deleted first.
@@ -80,10 +80,10 @@ Public Class cls_DB_BackupRestore
                 .FolderBrowserDialog1.Description = "DB をバックアップ（保存）したフォルダーを指定してください。"
                 If .FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
                     file1 = .FolderBrowserDialog1.SelectedPath & "\TC_DB.accdb"
-                    file2 = "C:\TaskClock\" & "TC_DB.accdb"
+                    file2 = CurDir() & "\" & "TC_DB.accdb"
                     If System.IO.File.Exists(file1) = True Then
                         ' コピーするファイル名とコピー先の関係を記述する（上書き）
-                        System.IO.File.Copy("C:\TaskClock\TC_DB.accdb", "C:\TaskClock\TC_DB_old.accdb", True)
+                        System.IO.File.Copy(CurDir() & "\TC_DB.accdb", CurDir() & "\TC_DB_old.accdb", True)
                         System.IO.File.Copy(file1, file2, True)
                         '　一覧 Clear
                         With My.Forms.frm_Main

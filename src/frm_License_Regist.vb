@@ -195,7 +195,7 @@ Public Class frm_License_Regist
         '試用期間が切れたとき、キャンセルするとバージョンアップへ
         If My.Forms.cls_Registry.is_Trial_Over Then
 
-            My.Forms.frm_TC_Version.ShowDialog()
+            My.Forms.frm_Infomation.ShowDialog()
             ' Ends the process as soon as the upgrade dialog closes, so an expired trial cannot go
             ' back to the main window.
             Environment.Exit(0)

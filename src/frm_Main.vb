@@ -156,6 +156,25 @@ Partial Public Class frm_Main
         cmb_Time.Visible = False
         cmb_Interval.Visible = False
         Timer1_Tick(Nothing, Nothing)           ' 時計をすぐに表示
+        prc_Trial_Check()
+    End Sub
+
+    ' 未登録ユーザーの試用期間（初回起動から14日）が過ぎていればライセンス登録へ。登録されなければ終了する
+    Private Sub prc_Trial_Check()
+        With cls_Registry
+            .regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(.regOpenSubKey, False)
+            .str_LicenseHold = .regkey.GetValue("LicenseHold")
+            .str_FirstRunDate = .regkey.GetValue("FirstRun")
+            .regkey.Close()
+            .is_Trial_Over = .str_LicenseHold <> "Genuine" AndAlso DateTime.Parse(.str_FirstRunDate).AddDays(14) < DateTime.Now
+            If .is_Trial_Over Then
+                frm_License_Regist.ShowDialog()
+                .regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(.regOpenSubKey, False)
+                .str_LicenseHold = .regkey.GetValue("LicenseHold")
+                .regkey.Close()
+                If .str_LicenseHold <> "Genuine" Then Me.Close()
+            End If
+        End With
     End Sub
 
     Public Sub prc_DB_Connect_Open()
@@ -370,6 +389,40 @@ Partial Public Class frm_Main
     Private Sub Menu_Log_Click(sender As Object, e As EventArgs) Handles Menu_Log.Click
         frm_Log_Display.Show()
         frm_Log_Display.Activate()
+    End Sub
+
+    Private Sub Menu_DB_Backup_Click(sender As Object, e As EventArgs) Handles Menu_DB_Backup.Click
+        cls_DB_BackupRestore.prc_DB_Backup()
+    End Sub
+
+    Private Sub Menu_DB_Restore_Click(sender As Object, e As EventArgs) Handles Menu_DB_Restore.Click
+        cls_DB_BackupRestore.prc_DB_Restore()
+    End Sub
+
+    Private Sub Menu_TC_Version_Click(sender As Object, e As EventArgs) Handles Menu_TC_Version.Click, Menu_PC_Information.Click
+        frm_Infomation.ShowDialog()
+    End Sub
+
+    Private Sub Menu_License_Click(sender As Object, e As EventArgs) Handles Menu_License.Click
+        frm_License_Info.ShowDialog()
+    End Sub
+
+    ' 操作マニュアル（プログラムと同じフォルダーの PDF）を既定のビューアーで開く
+    Private Sub Menu_Manual_Click(sender As Object, e As EventArgs) Handles Menu_Manual.Click
+        Dim str_Manual As String = System.IO.Path.Combine(Application.StartupPath, "TaskClock_Manual.pdf")
+        Try
+            If Environment.OSVersion.Platform = PlatformID.Unix Then    ' Windows 以外は xdg-open が既定のビューアーで開く
+                myProcess = Process.Start("xdg-open", """" & str_Manual & """")
+            Else
+                myProcess = Process.Start(str_Manual)
+            End If
+        Catch ex As Exception
+            MessageBox.Show("操作マニュアルを開けませんでした。" & vbCr & ex.Message, "Task Clock")
+        End Try
+    End Sub
+
+    Private Sub Menu_Question_Click(sender As Object, e As EventArgs) Handles Menu_Question.Click
+        MessageBox.Show("お問い合わせ先" & vbCr & vbCr & "サンプル工房" & vbCr & "http://www.sample-works.example", "Task Clock")
     End Sub
 
     '-------------------------------- タスク一覧のクリック ----------------------------------------------------

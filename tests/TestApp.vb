@@ -36,9 +36,10 @@ Public Module TestApp
 
     ' The start command: the program's folder with TC_DB.accdb made from TC_DB.sql (and the
     ' test's own rows), then frm_Main as the main form.
-    Public Function StartApp(Optional sql As String = "") As frm_Main
+    Public Function StartApp(Optional sql As String = "", Optional firstRun As String = Nothing) As frm_Main
         Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "tc_" & Guid.NewGuid().ToString("N"))).FullName
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\TC", False)
+        If firstRun IsNot Nothing Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\TC").SetValue("FirstRun", firstRun)
         SQLite_NonQuery(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TC_DB.sql")) & sql)
         Return Restart()
     End Function
@@ -99,23 +100,32 @@ Public Module TestApp
         grid.CurrentCell = grid(If(column = "TaskName", "TaskID", "TaskName"), row)
     End Sub
 
-    ' Answers the next modal boxes with these buttons, one each, in order.
-    Public Sub Answer(ParamArray buttons() As String)
-        Dim queue As New Queue(Of String)(buttons)
+    ' Hands each modal form that is open to the handler, until it returns True.
+    Public Sub OnModal(handler As Func(Of Form, Boolean))
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If queue.Count = 0 OrElse Not box.Modal Then Continue For
+                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                    If handler(box) Then
+                        timer.Dispose()
+                        Exit For
+                    End If
+                Next
+            End Sub
+        timer.Start()
+    End Sub
+
+    ' Answers the next modal boxes with these buttons, one each, in order, keeping their texts.
+    Public Sub Answer(ParamArray buttons() As String)
+        Dim queue As New Queue(Of String)(buttons)
+        OnModal(Function(box)
                     Dim button = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = queue.Peek())
-                    If button Is Nothing Then Continue For
+                    If button Is Nothing Then Return False
                     queue.Dequeue()
                     Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     Messages.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
                     button.PerformClick()
-                Next
-                If queue.Count = 0 Then timer.Dispose()
-            End Sub
-        timer.Start()
+                    Return queue.Count = 0
+                End Function)
     End Sub
 End Module
