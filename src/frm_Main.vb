@@ -197,7 +197,7 @@ Partial Public Class frm_Main
 
     ' ユーザーの TC_Setting を各フォームが参照する値に読み込む
     Private Sub prc_TC_Setting_Select()
-        db_Com = New OleDbCommand("SELECT Set_Name, Set_YesNo, Set_Integer1, Set_Text1 FROM TC_Setting WHERE UserID = ?", db_Connect)
+        db_Com = New OleDbCommand("SELECT Set_Name, Set_YesNo, Set_Integer1, Set_Text1, Set_Integer2 FROM TC_Setting WHERE UserID = ?", db_Connect)
         db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = str_UserID
         db_Read = db_Com.ExecuteReader
         While db_Read.Read
@@ -211,6 +211,9 @@ Partial Public Class frm_Main
                 Case "Alarm_File"
                     str_Alarm_File = db_Read.GetString(3)
                     If str_Alarm_File = "" Then str_Alarm_File = "TC_Ringin.wav"
+                Case "Setting_Location"
+                    Setting_Location_X = CInt(db_Read.GetValue(2))
+                    Setting_Location_Y = CInt(db_Read.GetValue(4))
             End Select
         End While
         db_Read.Close()
@@ -401,6 +404,14 @@ Partial Public Class frm_Main
 
     Private Sub Menu_TC_Version_Click(sender As Object, e As EventArgs) Handles Menu_TC_Version.Click, Menu_PC_Information.Click
         frm_Infomation.ShowDialog()
+    End Sub
+
+    Private Sub Menu_TC_Settings_Click(sender As Object, e As EventArgs) Handles Menu_TC_Settings.Click
+        frm_Setting.Location = New Point(Setting_Location_X, Setting_Location_Y)
+        frm_Setting.ShowDialog()
+        Setting_Location_X = frm_Setting.Left
+        Setting_Location_Y = frm_Setting.Top
+        frm_Setting.Dispose()                   ' 次回は保存された設定を読み直す
     End Sub
 
     Private Sub Menu_License_Click(sender As Object, e As EventArgs) Handles Menu_License.Click

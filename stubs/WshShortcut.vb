@@ -31,7 +31,8 @@ Namespace IWshRuntimeLibrary
         Public Property IconLocation As String Implements IWshShortcut.IconLocation
 
         Public Sub Save() Implements IWshShortcut.Save
-            System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(str_Path))
+            Dim folder As String = System.IO.Path.GetDirectoryName(str_Path)
+            If folder <> "" Then System.IO.Directory.CreateDirectory(folder)
             System.IO.File.WriteAllLines(str_Path, {
                 "TargetPath=" & TargetPath,
                 "Description=" & Description,

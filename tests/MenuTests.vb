@@ -55,23 +55,20 @@ Public Class MenuTests
                   Dim main = StartApp()
                   Dim info As frm_License_Info = Nothing
                   Dim regist As frm_License_Regist = Nothing
-                  OnModal(Function(box)
-                              If TypeOf box Is frm_License_Info AndAlso info Is Nothing Then
-                                  info = box
-                                  info.BeginInvoke(New MethodInvoker(AddressOf info.cmd_InputKey.PerformClick))
-                              ElseIf TypeOf box Is frm_License_Regist Then
-                                  regist = box
-                                  For Each key In {regist.tbx_Key_1, regist.tbx_Key_2, regist.tbx_Key_3, regist.tbx_Key_4}
-                                      key.Text = "ABCD"
-                                  Next
-                                  Assert.Equal("ライセンスキーが正しくありません", regist.lbl_msg.Text)
-                                  Assert.False(regist.cmd_License_Regist.Enabled)
-                                  regist.cmd_Cancel.PerformClick()
-                                  info.Close()
-                                  Return True
-                              End If
-                              Return False
-                          End Function)
+                  InDialog(Of frm_License_Info)(Sub(box)
+                                                    info = box
+                                                    InDialog(Of frm_License_Regist)(Sub(dialog)
+                                                                                        regist = dialog
+                                                                                        For Each key In {dialog.tbx_Key_1, dialog.tbx_Key_2, dialog.tbx_Key_3, dialog.tbx_Key_4}
+                                                                                            key.Text = "ABCD"
+                                                                                        Next
+                                                                                        Assert.Equal("ライセンスキーが正しくありません", dialog.lbl_msg.Text)
+                                                                                        Assert.False(dialog.cmd_License_Regist.Enabled)
+                                                                                        dialog.cmd_Cancel.PerformClick()
+                                                                                    End Sub)
+                                                    box.cmd_InputKey.PerformClick()
+                                                    box.Close()
+                                                End Sub)
                   main.Menu_License.PerformClick()
                   Assert.Equal("（未登録）", info.lbl_UserName.Text)
                   Assert.Equal(Date.Now.ToString("yyyy/MM/dd"), info.lbl_FirstRunDate.Text)

@@ -31,6 +31,8 @@ Public Module TestApp
                                   err = ex
                               End Try
                           End Sub)
+        If err Is Nothing Then err = dialog_Error
+        dialog_Error = Nothing
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 
@@ -113,6 +115,25 @@ Public Module TestApp
                 Next
             End Sub
         timer.Start()
+    End Sub
+
+    ' Works in the next modal form of type T once it is open, as its user does; a failure there
+    ' closes it and fails the test.
+    Private dialog_Error As Exception
+    Public Sub InDialog(Of T As Form)(action As Action(Of T))
+        OnModal(Function(box)
+                    If Not TypeOf box Is T Then Return False
+                    box.BeginInvoke(New MethodInvoker(
+                        Sub()
+                            Try
+                                action(DirectCast(box, T))
+                            Catch ex As Exception
+                                dialog_Error = ex
+                                box.Close()
+                            End Try
+                        End Sub))
+                    Return True
+                End Function)
     End Sub
 
     ' Answers the next modal boxes with these buttons, one each, in order, keeping their texts.
