@@ -6,9 +6,6 @@ Public Class frm_Log_Display
     Public dSet_Log As DataSet
 
     Private Sub frm_Log_Display_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' 位置と大きさはレジストリから（cls_Registry.prc_Get_Registry が読む）
-        Me.Location = New Point(cls_Registry.int_Log_Location_X, cls_Registry.int_Log_Location_Y)
-        Me.Size = New Size(cls_Registry.int_Log_Size_W, cls_Registry.int_Log_Size_H)
         Me.Text = frm_Main.str_UserName & "さんのログ"
         prc_TC_Log_Select()
     End Sub
@@ -33,6 +30,5 @@ Public Class frm_Log_Display
         cls_Registry.regkey.SetValue("Log_Size_W", Me.Size.Width.ToString())
         cls_Registry.regkey.SetValue("Log_Size_H", Me.Size.Height.ToString())
         cls_Registry.regkey.Close()
-        cls_Registry.prc_Get_Registry()
     End Sub
 End Class

@@ -156,6 +156,7 @@ Partial Public Class frm_Main
         cmb_Time.Visible = False
         cmb_Interval.Visible = False
         Timer1_Tick(Nothing, Nothing)           ' 時計をすぐに表示
+        If frm_Setting.bln_Schedule_Display_Yes Then prc_Form_Show(frm_Schedule, "Schedule")  ' 今日のスケジュール
         prc_Trial_Check()
     End Sub
 
@@ -211,6 +212,8 @@ Partial Public Class frm_Main
                 Case "Alarm_File"
                     str_Alarm_File = db_Read.GetString(3)
                     If str_Alarm_File = "" Then str_Alarm_File = "TC_Ringin.wav"
+                Case "Schedule_Display"
+                    frm_Setting.bln_Schedule_Display_Yes = db_Read.GetString(1) <> "0"
                 Case "Setting_Location"
                     Setting_Location_X = CInt(db_Read.GetValue(2))
                     Setting_Location_Y = CInt(db_Read.GetValue(4))
@@ -390,8 +393,23 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub Menu_Log_Click(sender As Object, e As EventArgs) Handles Menu_Log.Click
-        frm_Log_Display.Show()
-        frm_Log_Display.Activate()
+        prc_Form_Show(frm_Log_Display, "Log")
+    End Sub
+
+    Private Sub Menu_Schedule_Click(sender As Object, e As EventArgs) Handles Menu_Display_Schedule.Click, Menu_Schedule_Today.Click
+        prc_Form_Show(frm_Schedule, "Schedule")
+    End Sub
+
+    ' 閉じていたウィンドウはレジストリの位置と大きさ（str_Name & "_Location_X" など）で開く
+    Private Sub prc_Form_Show(frm As Form, str_Name As String)
+        If Not frm.Visible Then
+            cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, False)
+            frm.Location = New Point(CInt(cls_Registry.regkey.GetValue(str_Name & "_Location_X")), CInt(cls_Registry.regkey.GetValue(str_Name & "_Location_Y")))
+            frm.Size = New Size(CInt(cls_Registry.regkey.GetValue(str_Name & "_Size_W")), CInt(cls_Registry.regkey.GetValue(str_Name & "_Size_H")))
+            cls_Registry.regkey.Close()
+        End If
+        frm.Show()
+        frm.Activate()
     End Sub
 
     Private Sub Menu_DB_Backup_Click(sender As Object, e As EventArgs) Handles Menu_DB_Backup.Click

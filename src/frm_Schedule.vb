@@ -1379,9 +1379,9 @@ Public Class frm_Schedule
 
             db_Com = New OleDbCommand(str_SQL, frm_Main.db_Connect)
 
-            ' On an empty table MAX returns DBNull and the conversion to Integer throws. The
-            ' message is shown and int_PKY keeps the value it held before.
-            int_PKY = db_Com.ExecuteScalar()
+            ' On an empty table MAX returns DBNull, and int_PKY keeps the value it held before.
+            Dim obj_Max As Object = db_Com.ExecuteScalar()
+            If Not IsDBNull(obj_Max) Then int_PKY = obj_Max
 
         Catch ex As Exception
             MessageBox.Show("例外発生：prc_ＤＢに追加：PKY 最大値の取得" & Chr(13) & ex.Message)

@@ -1,0 +1,45 @@
+Public Class ScheduleTests
+    Private Shared ReadOnly today As String = Date.Now.ToString("yyyy/MM/dd")
+
+    Private Shared Sub TypeName(grid As DataGridView, row As Integer, name As String)
+        grid.CurrentCell = grid("ScheduleName", row)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = name
+        grid.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub Changed_and_deleted_entries_are_saved()
+        RunUI(Sub()
+                  Dim main = StartApp($"INSERT INTO TC_Schedule VALUES (1, '1', '朝会', '{today}', '09:00', '', '', '');" &
+                                      $"INSERT INTO TC_Schedule VALUES (2, '1', '定例', '{today}', '15:00', '', '', '');")
+                  main.Menu_Display_Schedule.PerformClick()
+                  Dim schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
+                  TypeName(schedule.dgv_Schedule, 0, "朝礼")
+                  Answer("Yes")
+                  ClickCell(schedule.dgv_Schedule, "Delete", 1)
+                  Assert.Equal("削除しますか？", Messages.Last())
+                  schedule.Close()
+                  Assert.Equal({"朝礼"}, Query("SELECT ScheduleName FROM TC_Schedule").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Todays_schedule_opens_at_the_start_and_searches_list_their_entries()
+        RunUI(Sub()
+                  Dim main = StartApp("UPDATE TC_Setting SET Set_YesNo = '1' WHERE Set_Name = 'Schedule_Display';" &
+                                      $"INSERT INTO TC_Schedule VALUES (1, '1', '日付のみ', '{today}', '', '', '', '');" &
+                                      "INSERT INTO TC_Schedule VALUES (2, '1', '時刻のみ', '', '12:00', '', '13:00', '');" &
+                                      $"INSERT INTO TC_Schedule VALUES (3, '1', '両方', '{today}', '14:00', '', '', '');")
+                  Dim schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
+                  Dim names = Function() schedule.dgv_Schedule.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("ScheduleName").Value)).ToArray()
+                  Assert.True(schedule.Visible)
+                  Assert.Equal({"日付のみ", "両方"}, names())
+                  schedule.Menu_検索_日付のみ.PerformClick()
+                  Assert.Equal({"日付のみ"}, names())
+                  schedule.Menu_検索_時刻のみ.PerformClick()
+                  Assert.Equal({"時刻のみ"}, names())
+              End Sub)
+    End Sub
+
+End Class
