@@ -747,6 +747,7 @@ Public Class frm_Excel_Import
         '　dgv_TaskClock の行を削除する
         '*************************************
         With dgv_TaskClock
+            .CurrentCell = Nothing      ' Mono の DataGridView は現在のセルの行を削除できない
             ' The upper bound is evaluated once, so removing index 0 Count times empties the grid.
             ' The same pattern appears in prc_DGV_Initialize.
             For i As Integer = 0 To .Rows.Count - 1

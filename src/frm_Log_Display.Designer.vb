@@ -22,6 +22,7 @@ Partial Class frm_Log_Display
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.Menu_グラフ表示 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Menu_グラフ設定 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Menu_Excel_Import = New System.Windows.Forms.ToolStripMenuItem()
         Me.Chart1 = New System.Windows.Forms.DataVisualization.Charting.Chart()
         Me.lbl_header_msg = New System.Windows.Forms.Label()
         Me.dgv_Log = New System.Windows.Forms.DataGridView()
@@ -33,7 +34,7 @@ Partial Class frm_Log_Display
         'MenuStrip1
         '
         Me.MenuStrip1.BackColor = System.Drawing.SystemColors.GradientInactiveCaption
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Menu_グラフ表示, Me.Menu_グラフ設定})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Menu_グラフ表示, Me.Menu_グラフ設定, Me.Menu_Excel_Import})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(784, 24)
@@ -50,6 +51,12 @@ Partial Class frm_Log_Display
         Me.Menu_グラフ設定.Enabled = False
         Me.Menu_グラフ設定.Name = "Menu_グラフ設定"
         Me.Menu_グラフ設定.Text = "グラフ設定(&S)"
+        '
+        'Menu_Excel_Import
+        '
+        Me.Menu_Excel_Import.Name = "Menu_Excel_Import"
+        Me.Menu_Excel_Import.Text = "Excel インポート(&I)"
+        Me.Menu_Excel_Import.ToolTipText = "Excel のシートからログを取り込みます。"
         '
         'Chart1
         '
@@ -111,5 +118,6 @@ Partial Class frm_Log_Display
     Friend WithEvents dgv_Log As System.Windows.Forms.DataGridView
     Friend WithEvents Menu_グラフ表示 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Menu_グラフ設定 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Excel_Import As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Chart1 As System.Windows.Forms.DataVisualization.Charting.Chart
 End Class

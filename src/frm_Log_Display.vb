@@ -35,6 +35,11 @@ Public Class frm_Log_Display
         cls_Registry.regkey.SetValue("Log_Size_H", Me.Size.Height.ToString())
         cls_Registry.regkey.Close()
     End Sub
+    Private Sub Menu_Excel_Import_Click(sender As Object, e As EventArgs) Handles Menu_Excel_Import.Click
+        frm_Excel_Import.ShowDialog(Me)
+        prc_TC_Log_Select()                     ' 取り込んだログを一覧に表示
+    End Sub
+
     '-------------------------------- グラフ ----------------------------------------------------
 
     Private Sub Menu_グラフ表示_Click(sender As Object, e As EventArgs) Handles Menu_グラフ表示.Click

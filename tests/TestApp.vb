@@ -31,7 +31,7 @@ Public Module TestApp
                                   err = ex
                               End Try
                           End Sub)
-        If err Is Nothing Then err = dialog_Error
+        If dialog_Error IsNot Nothing Then err = dialog_Error     ' it came first
         dialog_Error = Nothing
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
