@@ -41,7 +41,7 @@ Public Class frm_Live_Update
 
     Public Sub prc_Get_Server_Version()
         Try
-            File_Name = "C:\TaskClock\Version_TaskClock.txt"
+            File_Name = CurDir() & "\Version_TaskClock.txt"
             client.DownloadFile("http://vendor.example/software/download/TaskClock/Version_TaskClock.txt", File_Name)
             btn_Execute.Enabled = True
         Catch ex As Exception
@@ -66,22 +66,22 @@ Public Class frm_Live_Update
 
     Public Sub prc_Download_Unzip()
         Try
-            If System.IO.File.Exists("C:\TaskClock\TaskClock_Prog_Only.exe") = True Then System.IO.File.Delete("C:\TaskClock\TaskClock_Prog_Only.exe")
+            If System.IO.File.Exists(CurDir() & "\TaskClock_Prog_Only.exe") = True Then System.IO.File.Delete(CurDir() & "\TaskClock_Prog_Only.exe")
             lbl_msg.Text = "ダウンロード中・・・・・"
             Refresh()
-            File_Name = "C:\TaskClock\TaskClock_Prog_Only.exe"
+            File_Name = CurDir() & "\TaskClock_Prog_Only.exe"
             client.DownloadFile("http://vendor.example/software/download/TaskClock/TaskClock_Prog_Only.exe", File_Name)
         Catch ex As Exception
             lbl_msg.Text = "［ERR_21］" & vbCr & "TaskClock_Prog_Only.exe が、サーバー上に見つかりません。" & vbCr & "サンプル開発社にご連絡ください。"
             Exit Sub
         End Try
         Try
-            If System.IO.File.Exists("C:\TaskClock\TaskClock_Old.exe") = True Then System.IO.File.Delete("C:\TaskClock\TaskClock_Old.exe")
-            My.Computer.FileSystem.RenameFile("C:\TaskClock\TaskClock.exe", "TaskClock_Old.exe")
+            If System.IO.File.Exists(CurDir() & "\TaskClock_Old.exe") = True Then System.IO.File.Delete(CurDir() & "\TaskClock_Old.exe")
+            My.Computer.FileSystem.RenameFile(CurDir() & "\TaskClock.exe", "TaskClock_Old.exe")
             Process1.StartInfo.FileName = File_Name
             Process1.Start()
             Process1.WaitForExit()
-            My.Computer.FileSystem.RenameFile("C:\TaskClock\TaskClock_New.exe", "TaskClock.exe")
+            My.Computer.FileSystem.RenameFile(CurDir() & "\TaskClock_New.exe", "TaskClock.exe")
             System.IO.File.Delete(File_Name)
             cls_Registry.regkey = Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, True)    ' 書込み可属性でオープンする
             cls_Registry.regkey.SetValue("Version", str_Server_Version)

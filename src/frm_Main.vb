@@ -437,6 +437,22 @@ Partial Public Class frm_Main
     End Sub
 
     ' 操作マニュアル（プログラムと同じフォルダーの PDF）を既定のビューアーで開く
+    ' ライブアップデートはライセンスが登録されている場合のみ
+    Private Sub Menu_LiveUpdate_Click(sender As Object, e As EventArgs) Handles Menu_LiveUpdate.Click
+        cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, False)
+        cls_Registry.str_LicenseHold = cls_Registry.regkey.GetValue("LicenseHold")
+        cls_Registry.regkey.Close()
+        If cls_Registry.str_LicenseHold <> "Genuine" Then
+            MessageBox.Show("ライブアップデートは、ライセンスが登録されている場合のみ実行できます。", "Task Clock")
+            Exit Sub
+        End If
+        If Not BGWorker_LiveUpdate.IsBusy Then BGWorker_LiveUpdate.RunWorkerAsync()
+    End Sub
+
+    Private Sub BGWorker_LiveUpdate_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BGWorker_LiveUpdate.DoWork
+        Me.Invoke(New MethodInvoker(Sub() frm_Live_Update.ShowDialog(Me)))   ' 画面はメインウィンドウのスレッドで
+    End Sub
+
     Private Sub Menu_Manual_Click(sender As Object, e As EventArgs) Handles Menu_Manual.Click
         Dim str_Manual As String = System.IO.Path.Combine(Application.StartupPath, "TaskClock_Manual.pdf")
         Try

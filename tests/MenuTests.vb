@@ -111,4 +111,16 @@ Public Class MenuTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Live_update_is_refused_to_a_trial_user()
+        RunUI(Sub()
+                  Dim main = StartApp()
+                  Answer("OK")
+                  main.Menu_LiveUpdate.PerformClick()
+                  Assert.Equal("ライブアップデートは、ライセンスが登録されている場合のみ実行できます。", Messages.Last())
+                  Wait(300)
+                  Assert.Empty(Application.OpenForms.OfType(Of frm_Live_Update))
+              End Sub)
+    End Sub
+
 End Class
