@@ -23,6 +23,10 @@ Public Class frm_Log_Display
         dgv_Log.DataSource = dSet_Log.Tables("TC_Log")
         dgv_Log.Columns("UserID").Visible = False
         dgv_Log.Columns("Target").Visible = False
+        Dim str_Header() As String = {"コード", "タスク名", "開始日", "開始時刻", "終了日", "終了時刻", "経過時間", "コメント"}
+        For i = 0 To str_Header.Length - 1
+            dgv_Log.Columns(i + 2).HeaderText = str_Header(i)
+        Next
         lbl_header_msg.Text = "ログ件数 = " & dSet_Log.Tables("TC_Log").Rows.Count.ToString
     End Sub
 
