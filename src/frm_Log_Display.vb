@@ -32,13 +32,9 @@ Public Class frm_Log_Display
 
     ' 位置と大きさをレジストリへ
     Private Sub frm_Log_Display_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, True)
-        cls_Registry.regkey.SetValue("Log_Location_X", Me.Location.X.ToString())
-        cls_Registry.regkey.SetValue("Log_Location_Y", Me.Location.Y.ToString())
-        cls_Registry.regkey.SetValue("Log_Size_W", Me.Size.Width.ToString())
-        cls_Registry.regkey.SetValue("Log_Size_H", Me.Size.Height.ToString())
-        cls_Registry.regkey.Close()
+        frm_Main.prc_Form_Place_Save(Me, "Log")
     End Sub
+
     Private Sub Menu_Excel_Import_Click(sender As Object, e As EventArgs) Handles Menu_Excel_Import.Click
         frm_Excel_Import.ShowDialog(Me)
         prc_TC_Log_Select()                     ' 取り込んだログを一覧に表示

@@ -412,6 +412,16 @@ Partial Public Class frm_Main
         frm.Activate()
     End Sub
 
+    ' ウィンドウの位置と大きさをレジストリ（str_Name & "_Location_X" など）へ
+    Public Sub prc_Form_Place_Save(frm As Form, str_Name As String)
+        cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, True)
+        cls_Registry.regkey.SetValue(str_Name & "_Location_X", frm.Location.X.ToString())
+        cls_Registry.regkey.SetValue(str_Name & "_Location_Y", frm.Location.Y.ToString())
+        cls_Registry.regkey.SetValue(str_Name & "_Size_W", frm.Size.Width.ToString())
+        cls_Registry.regkey.SetValue(str_Name & "_Size_H", frm.Size.Height.ToString())
+        cls_Registry.regkey.Close()
+    End Sub
+
     Private Sub Menu_DB_Backup_Click(sender As Object, e As EventArgs) Handles Menu_DB_Backup.Click
         cls_DB_BackupRestore.prc_DB_Backup()
     End Sub
@@ -602,15 +612,7 @@ Partial Public Class frm_Main
         End If
         If bln_Log_Delete_Yes Then prc_Log_Delete()
 
-        ' ウィンドウの位置と大きさをレジストリへ
-        If Me.WindowState = FormWindowState.Normal Then
-            cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, True)
-            cls_Registry.regkey.SetValue("Main_Location_X", Me.Location.X.ToString())
-            cls_Registry.regkey.SetValue("Main_Location_Y", Me.Location.Y.ToString())
-            cls_Registry.regkey.SetValue("Main_Size_W", Me.Size.Width.ToString())
-            cls_Registry.regkey.SetValue("Main_Size_H", Me.Size.Height.ToString())
-            cls_Registry.regkey.Close()
-        End If
+        If Me.WindowState = FormWindowState.Normal Then prc_Form_Place_Save(Me, "Main")
         db_Connect.Close()
     End Sub
 
