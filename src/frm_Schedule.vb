@@ -551,7 +551,7 @@ Public Class frm_Schedule
             frm_Schedule_Input.DTPicker_S_Date.Checked = False
 
         Else
-            frm_Schedule_Input.DTPicker_S_Date.Text = dgv_Schedule.CurrentRow.Cells(3).Value
+            frm_Schedule_Input.DTPicker_S_Date.Value = CDate(dgv_Schedule.CurrentRow.Cells(3).Value)   ' Mono の Text は表示形式でしか読めない
             frm_Schedule_Input.DTPicker_S_Date.Checked = True
         End If
 
@@ -564,10 +564,10 @@ Public Class frm_Schedule
 
         If (IsDBNull(dgv_Schedule(5, e.RowIndex)) OrElse dgv_Schedule(5, e.RowIndex).Value.ToString() = "") OrElse dgv_Schedule(5, e.RowIndex).Value.ToString() = "～" Then
             frm_Schedule_Input.DTPicker_E_Date.Checked = False
-            frm_Schedule_Input.DTPicker_E_Date.Text = ""
+            frm_Schedule_Input.DTPicker_E_Date.Value = Date.Now     ' 日付なし（Text = "" と同じ）
         Else
             frm_Schedule_Input.DTPicker_E_Date.Checked = True
-            frm_Schedule_Input.DTPicker_E_Date.Text = dgv_Schedule(5, e.RowIndex).Value
+            frm_Schedule_Input.DTPicker_E_Date.Value = CDate(dgv_Schedule(5, e.RowIndex).Value)
         End If
 
         If IsDBNull(dgv_Schedule.CurrentRow.Cells(6)) OrElse dgv_Schedule.CurrentRow.Cells(6).Value.ToString() = "" Then

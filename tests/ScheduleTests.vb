@@ -42,4 +42,35 @@ Public Class ScheduleTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Input_dialog_saves_a_change_and_refuses_an_end_before_the_start_and_an_empty_name()
+        RunUI(Sub()
+                  Dim main = StartApp($"INSERT INTO TC_Schedule VALUES (1, '1', '会議', '{today}', '09:00', '{today}', '10:00', '');")
+                  main.Menu_Display_Schedule.PerformClick()
+                  Dim schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
+                  InDialog(Of frm_Schedule_Input)(Sub(input)
+                                                      Assert.Equal("会議", input.tbx_ScheduleName.Text)
+                                                      input.DTPicker_S_Date.Value = Date.Now.AddDays(2)
+                                                      Answer("OK")
+                                                      input.btn_確定.PerformClick()
+                                                      input.DTPicker_S_Date.Value = Date.Now
+                                                      input.tbx_ScheduleName.Text = "　"
+                                                      Answer("OK")
+                                                      input.btn_確定.PerformClick()
+                                                      Assert.True(input.Visible)
+                                                      input.tbx_ScheduleName.Text = "定例会議"
+                                                      input.cmb_S_Time.Text = "09:00"
+                                                      input.cmb_E_Time.Text = "11:30"
+                                                      input.btn_確定.PerformClick()
+                                                  End Sub)
+                  schedule.dgv_Schedule.CurrentCell = schedule.dgv_Schedule("S_Date", 0)
+                  GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                      Invoke(schedule.dgv_Schedule, {New DataGridViewCellEventArgs(3, 0)})
+                  Assert.Equal({"開始日が終了日より大きくなっています。" & vbCr & "日付を確認してください。",
+                                "スケジュール名が入力されていません。" & vbCr & "スケジュール名は必須入力です。"}, Messages)
+                  schedule.Close()
+                  Assert.Equal({"定例会議", today, "09:00", today, "11:30"}, Query("SELECT ScheduleName, S_Date, S_Time, E_Date, E_Time FROM TC_Schedule").Rows(0).ItemArray)
+              End Sub)
+    End Sub
+
 End Class
