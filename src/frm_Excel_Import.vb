@@ -547,7 +547,7 @@ Public Class frm_Excel_Import
                 drag_Chr = dgv_Excel.Item(EX_Col, EX_Row).Value.ToString()
                 ' DoDragDrop does not return until the drop ends or is cancelled. The payload is a
                 ' string, which is the only type the targets accept.
-                tbx_DD_Temp.DoDragDrop(drag_Chr, DragDropEffects.Copy)
+                dgv_Excel.DoDragDrop(drag_Chr, DragDropEffects.Copy)     ' Mono は隠れたコントロールからはドロップを届けない
             End If
         End If
     End Sub
@@ -639,7 +639,7 @@ Public Class frm_Excel_Import
             ' dgv_Excel onto the trash is ignored.
             drag_Chr = "Trash"
 
-            tbx_DD_Temp.DoDragDrop(drag_Chr, DragDropEffects.Copy)
+            dgv_TaskClock.DoDragDrop(drag_Chr, DragDropEffects.Copy)
 
         End If
 

@@ -24,7 +24,7 @@ Public Class ExcelImportTests
     End Sub
 
     ' What a drag of an Excel cell onto a TaskClock column leaves: the drag's start (the mouse
-    ' down on the cell, whose DoDragDrop Mono can't run here) and its drop on the column.
+    ' down on the cell, whose DoDragDrop waits for a real mouse) and its drop on the column.
     Private Shared Sub Drag(import As frm_Excel_Import, excel_Col As Integer, taskClock_Col As Integer)
         Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
         import.GetType().GetField("EX_Col", flags).SetValue(import, excel_Col)
