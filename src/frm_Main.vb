@@ -164,19 +164,23 @@ Partial Public Class frm_Main
     Private Sub prc_Trial_Check()
         With cls_Registry
             .regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(.regOpenSubKey, False)
-            .str_LicenseHold = .regkey.GetValue("LicenseHold")
             .str_FirstRunDate = .regkey.GetValue("FirstRun")
             .regkey.Close()
-            .is_Trial_Over = .str_LicenseHold <> "Genuine" AndAlso DateTime.Parse(.str_FirstRunDate).AddDays(14) < DateTime.Now
+            .is_Trial_Over = fnc_LicenseHold() <> "Genuine" AndAlso DateTime.Parse(.str_FirstRunDate).AddDays(14) < DateTime.Now
             If .is_Trial_Over Then
                 frm_License_Regist.ShowDialog()
-                .regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(.regOpenSubKey, False)
-                .str_LicenseHold = .regkey.GetValue("LicenseHold")
-                .regkey.Close()
-                If .str_LicenseHold <> "Genuine" Then Me.Close()
+                If fnc_LicenseHold() <> "Genuine" Then Me.Close()
             End If
         End With
     End Sub
+
+    ' レジストリのライセンス状態（"Trial" または登録後の "Genuine"）
+    Private Function fnc_LicenseHold() As String
+        cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, False)
+        cls_Registry.str_LicenseHold = cls_Registry.regkey.GetValue("LicenseHold")
+        cls_Registry.regkey.Close()
+        Return cls_Registry.str_LicenseHold
+    End Function
 
     Public Sub prc_DB_Connect_Open()
         If db_Connect Is Nothing Then
@@ -449,10 +453,7 @@ Partial Public Class frm_Main
     ' 操作マニュアル（プログラムと同じフォルダーの PDF）を既定のビューアーで開く
     ' ライブアップデートはライセンスが登録されている場合のみ
     Private Sub Menu_LiveUpdate_Click(sender As Object, e As EventArgs) Handles Menu_LiveUpdate.Click
-        cls_Registry.regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cls_Registry.regOpenSubKey, False)
-        cls_Registry.str_LicenseHold = cls_Registry.regkey.GetValue("LicenseHold")
-        cls_Registry.regkey.Close()
-        If cls_Registry.str_LicenseHold <> "Genuine" Then
+        If fnc_LicenseHold() <> "Genuine" Then
             MessageBox.Show("ライブアップデートは、ライセンスが登録されている場合のみ実行できます。", "Task Clock")
             Exit Sub
         End If
