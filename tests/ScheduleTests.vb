@@ -25,16 +25,28 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub Todays_schedule_opens_at_the_start_and_searches_list_their_entries()
+    Public Sub Todays_schedule_opens_at_the_start_and_picked_dates_and_searches_list_their_entries()
+        Dim day = Function(n As Integer) Date.Today.AddDays(n).ToString("yyyy/MM/dd")
         RunUI(Sub()
                   Dim main = StartApp("UPDATE TC_Setting SET Set_YesNo = '1' WHERE Set_Name = 'Schedule_Display';" &
                                       $"INSERT INTO TC_Schedule VALUES (1, '1', '日付のみ', '{today}', '', '', '', '');" &
                                       "INSERT INTO TC_Schedule VALUES (2, '1', '時刻のみ', '', '12:00', '', '13:00', '');" &
-                                      $"INSERT INTO TC_Schedule VALUES (3, '1', '両方', '{today}', '14:00', '', '', '');")
+                                      $"INSERT INTO TC_Schedule VALUES (3, '1', '両方', '{today}', '14:00', '', '', '');" &
+                                      $"INSERT INTO TC_Schedule VALUES (4, '1', '連休', '{day(1)}', '09:00', '{day(3)}', '', '');" &
+                                      $"INSERT INTO TC_Schedule VALUES (5, '1', '来週', '{day(7)}', '10:00', '', '', '');")
                   Dim schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
                   Dim names = Function() schedule.dgv_Schedule.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("ScheduleName").Value)).ToArray()
+                  Dim pick = Sub(first As Integer, last As Integer)
+                                 schedule.MonthCalendar1.SetSelectionRange(Date.Today.AddDays(first), Date.Today.AddDays(last))
+                                 GetType(MonthCalendar).GetMethod("OnDateSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                     Invoke(schedule.MonthCalendar1, {New DateRangeEventArgs(Date.Today.AddDays(first), Date.Today.AddDays(last))})
+                             End Sub
                   Assert.True(schedule.Visible)
                   Assert.Equal({"日付のみ", "両方"}, names())
+                  pick(2, 2)
+                  Assert.Equal({"連休"}, names())
+                  pick(3, 7)
+                  Assert.Equal({"連休", "来週"}, names())
                   schedule.Menu_検索_日付のみ.PerformClick()
                   Assert.Equal({"日付のみ"}, names())
                   schedule.Menu_検索_時刻のみ.PerformClick()
