@@ -130,6 +130,7 @@ Public Class frm_Excel_Import
         '　行を削除する
         '*************************************
         With dgv_TaskClock
+            .CurrentCell = Nothing      ' Mono の DataGridView は現在のセルの行を削除できない
             For i As Integer = 0 To .Rows.Count - 1
                 .Rows.RemoveAt(0)
             Next i

@@ -95,7 +95,7 @@ Public Class frm_Log_Display
                 series.ChartType = SeriesChartType.Column
             End If
             For Each dRow_Graph As DataRow In dTbl_Graph.Rows
-                If Not IsDBNull(dRow_Graph(int_Col)) Then series.Points.AddXY(dRow_Graph("Label"), dRow_Graph(int_Col))
+                series.Points.AddXY(dRow_Graph("Label"), If(IsDBNull(dRow_Graph(int_Col)), 0, dRow_Graph(int_Col)))  ' 全系列に全ラベル
             Next
         Next
         int_Series_Cnt = Chart1.Series.Count

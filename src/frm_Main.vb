@@ -297,9 +297,14 @@ Partial Public Class frm_Main
         If is_Running AndAlso is_Continue_Alarm AndAlso DateTime.Now >= dt_AlarmTime Then
             AxWindowsMediaPlayer1.settings.setMode("loop", True)
             AxWindowsMediaPlayer1.URL = str_Alarm_File
+            frm_Alarm.lbl_TaskName.Text = dgv_Task("TaskName", dgv_MyWatch_Clicked_Row).Value
+            frm_Alarm.lbl_StartTime.Text = Format(dt_Start_DateTime, "HH:mm:ss")
+            frm_Alarm.lbl_AlarmMsg.Text = Format(dt_AlarmTime, "HH:mm") & " のアラーム時刻です"
             frm_Alarm.Show()
-            If ts_Interval_mm > TimeSpan.Zero Then      ' 間隔の指定があれば次のアラーム
-                dt_AlarmTime = dt_AlarmTime + ts_Interval_mm
+            If ts_Interval_mm > TimeSpan.Zero Then      ' 間隔の指定があれば次のアラーム（過ぎた時刻は飛ばす）
+                Do While dt_AlarmTime <= DateTime.Now
+                    dt_AlarmTime = dt_AlarmTime + ts_Interval_mm
+                Loop
                 slbl_AlarmTime.Text = Format(dt_AlarmTime, "HH:mm:ss")
             Else
                 is_Continue_Alarm = False
@@ -397,6 +402,7 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub Menu_Log_Click(sender As Object, e As EventArgs) Handles Menu_Log.Click
+        If frm_Log_Display.Visible Then frm_Log_Display.prc_TC_Log_Select()     ' 開いている一覧は読み直す
         prc_Form_Show(frm_Log_Display, "Log")
     End Sub
 

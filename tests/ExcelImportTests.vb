@@ -58,6 +58,9 @@ Public Class ExcelImportTests
                                                     Assert.Equal(0, Query("SELECT * FROM TC_Log").Rows.Count)
                                                     Drag(import, 0, 0)
                                                     import.btn_Import.PerformClick()
+                                                    ChooseFile(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "logs.xlsx"))
+                                                    import.btn_ファイル選択.PerformClick()      ' a second file in the same dialog
+                                                    Assert.Equal(4, import.dgv_Excel.RowCount)
                                                     import.Close()
                                                 End Sub)
                   log.Menu_Excel_Import.PerformClick()

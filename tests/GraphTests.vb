@@ -1,6 +1,7 @@
 Imports System.Windows.Forms.DataVisualization.Charting
 
 Public Class GraphTests
+    Private Shared ReadOnly day0 As String = Date.Now.AddDays(-2).ToString("yyyy/MM/dd")
     Private Shared ReadOnly day1 As String = Date.Now.AddDays(-1).ToString("yyyy/MM/dd")
     Private Shared ReadOnly day2 As String = Date.Now.ToString("yyyy/MM/dd")
 
@@ -11,7 +12,8 @@ Public Class GraphTests
     <Fact>
     Public Sub Each_view_shows_the_sums_of_the_logs_and_the_settings_reach_the_chart()
         RunUI(Sub()
-                  Dim main = StartApp($"INSERT INTO TC_Log VALUES ('1', '', '001', '会議', '{day1}', '09:00', '{day1}', '09:30', '00:30:00', '');" &
+                  Dim main = StartApp($"INSERT INTO TC_Log VALUES ('1', '', '001', '会議', '{day0}', '09:00', '{day0}', '09:10', '00:10:00', '');" &
+                                      $"INSERT INTO TC_Log VALUES ('1', '', '001', '会議', '{day1}', '09:00', '{day1}', '09:30', '00:30:00', '');" &
                                       $"INSERT INTO TC_Log VALUES ('1', '', '001', '会議', '{day1}', '10:00', '{day1}', '10:45', '00:45', '');" &
                                       $"INSERT INTO TC_Log VALUES ('1', '', '002', '資料作成', '{day1}', '11:00', '{day1}', '11:20', '00:20:00', '');" &
                                       $"INSERT INTO TC_Log VALUES ('1', '', '001', '会議', '{day2}', '09:00', '{day2}', '10:00', '01:00:00', '');" &
@@ -21,7 +23,7 @@ Public Class GraphTests
                   log.Menu_グラフ表示.PerformClick()
                   Assert.True(log.Chart1.Visible)
                   Assert.False(log.dgv_Log.Visible)
-                  Assert.Equal({$"会議 {day1} 75", $"会議 {day2} 60", $"資料作成 {day1} 20", $"資料作成 {day2} 15"}, Sums(log.Chart1))
+                  Assert.Equal({$"会議 {day0} 10", $"会議 {day1} 75", $"会議 {day2} 60", $"資料作成 {day0} 0", $"資料作成 {day1} 20", $"資料作成 {day2} 15"}, Sums(log.Chart1))
                   Assert.Equal(SeriesChartType.StackedColumn, log.Chart1.Series(0).ChartType)
 
                   log.Menu_グラフ設定.PerformClick()
@@ -30,12 +32,12 @@ Public Class GraphTests
                   setting.chk_100P.Checked = True
                   Assert.Equal(SeriesChartType.StackedColumn100, log.Chart1.Series(0).ChartType)
                   setting.cbx_グラフ.SelectedIndex = 1
-                  Assert.Equal({$"時間（分） {day1} 95", $"時間（分） {day2} 75"}, Sums(log.Chart1))
+                  Assert.Equal({$"時間（分） {day0} 10", $"時間（分） {day1} 95", $"時間（分） {day2} 75"}, Sums(log.Chart1))
                   setting.cbx_グラフ.SelectedIndex = 2
-                  Assert.Equal({$"{day1} 会議 75", $"{day1} 資料作成 20", $"{day2} 会議 60", $"{day2} 資料作成 15"}, Sums(log.Chart1))
+                  Assert.Equal({$"{day0} 会議 10", $"{day0} 資料作成 0", $"{day1} 会議 75", $"{day1} 資料作成 20", $"{day2} 会議 60", $"{day2} 資料作成 15"}, Sums(log.Chart1))
                   Assert.Equal(SeriesChartType.StackedColumn100, log.Chart1.Series(0).ChartType)
                   setting.cbx_グラフ.SelectedIndex = 3
-                  Assert.Equal({"時間（分） 会議 135", "時間（分） 資料作成 35"}, Sums(log.Chart1))
+                  Assert.Equal({"時間（分） 会議 145", "時間（分） 資料作成 35"}, Sums(log.Chart1))
 
                   setting.cbx_ColorPallete.SelectedIndex = 0
                   setting.cbx_DrawingStyle.SelectedIndex = 3

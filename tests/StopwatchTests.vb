@@ -4,6 +4,7 @@ Public Class StopwatchTests
     Public Sub Stopping_or_switching_a_timed_task_writes_its_log_row()
         RunUI(Sub()
                   Dim main = StartApp()
+                  main.Menu_Log.PerformClick()            ' the list stays open while the task is timed
                   ClickCell(main.dgv_Task, "MyWatch", 0)
                   Assert.Equal("■", main.dgv_Task("MyWatch", 0).Value)
                   Assert.Equal("会議", main.slbl_TaskName.Text)
@@ -58,8 +59,8 @@ Public Class StopwatchTests
     <Fact>
     Public Sub Alarm_opens_frm_Alarm_with_the_sound_and_通知不要_ends_the_repeats()
         RunUI(Sub()
-                  Dim alarm_At = Date.Now
-                  Dim main = StartApp($"UPDATE TC_Task SET Alarm = '1' WHERE ID = 1; UPDATE TC_Task SET AlarmTime_HH = '{alarm_At:HH}', AlarmTime_mm = '{alarm_At:mm}', Alarm_Interval = '5' WHERE ID = 2;")
+                  Dim alarm_At = Date.Now.AddMinutes(-3)
+                  Dim main = StartApp($"UPDATE TC_Task SET Alarm = '1' WHERE ID = 1; UPDATE TC_Task SET AlarmTime_HH = '{alarm_At:HH}', AlarmTime_mm = '{alarm_At:mm}', Alarm_Interval = '1' WHERE ID = 2;")
                   Dim started = Date.Now
                   ClickCell(main.dgv_Task, "MyWatch", 0)
                   Assert.Equal(started.AddMinutes(1).ToString("HH:mm"), main.slbl_AlarmTime.Text.Substring(0, 5))
@@ -67,9 +68,12 @@ Public Class StopwatchTests
                   Wait(1200)
                   Dim alarm = Global.TaskClock.My.MyProject.Forms.frm_Alarm
                   Assert.True(alarm.Visible)
+                  Assert.Equal({"資料作成", main.slbl_StartTime.Text, alarm_At.ToString("HH:mm") & " のアラーム時刻です"},
+                               {alarm.lbl_TaskName.Text, alarm.lbl_StartTime.Text, alarm.lbl_AlarmMsg.Text})
                   Assert.Equal("TC_Ringin.wav", main.AxWindowsMediaPlayer1.URL)
                   Assert.True(main.AxWindowsMediaPlayer1.Ctlcontrols.IsPlaying)
-                  Assert.Equal(alarm_At.AddMinutes(5).ToString("HH:mm"), main.slbl_AlarmTime.Text.Substring(0, 5))
+                  Dim next_Alarm = Date.Parse(main.slbl_AlarmTime.Text)     ' 過ぎた時刻は一度だけ鳴り、次は先の時刻
+                  Assert.InRange(next_Alarm, Date.Now, Date.Now.AddMinutes(1))
                   Assert.True(main.is_Continue_Alarm)
                   alarm.cmd_NoAlarm.PerformClick()
                   Assert.False(main.is_Continue_Alarm)
