@@ -407,6 +407,7 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub Menu_Schedule_Click(sender As Object, e As EventArgs) Handles Menu_Display_Schedule.Click, Menu_Schedule_Today.Click
+        If sender Is Menu_Schedule_Today AndAlso frm_Schedule.Visible Then frm_Schedule.Close()   ' 開き直して今日を表示
         prc_Form_Show(frm_Schedule, "Schedule")
     End Sub
 

@@ -520,6 +520,8 @@ Public Class frm_Schedule
             Exit Sub
         End If
 
+        dgv_Schedule.EndEdit()      ' Mono はダブルクリックしたセルを編集し始め、その古い値が入力画面の値を上書きする
+
         ' フォーマットチェック
         prc_フォーマットチェック()
         If bln_エラー有り = True Then
@@ -776,9 +778,9 @@ Public Class frm_Schedule
                     ' contains the deleted key.
                     prc_ＤＢ_レコード削除()
 
+                    prc_tbl_Schedule_データ取得()
                     ' DataSourceの指定
                     dgv_Schedule.DataSource = dSet_Schedule.Tables("tbl_Schedule")
-                    prc_tbl_Schedule_データ取得()
 
                 End If
 

@@ -241,7 +241,7 @@ Public Class frm_Schedule_Input
             ' The short date string is converted back to a Date, which drops the time of day
             ' before the weekday is looked up.
             dt_Date = DTPicker_S_Date.Value.ToShortDateString
-            str_曜日 = WeekdayName(Weekday(dt_Date, vbSunday), , vbSystem)
+            str_曜日 = WeekdayName(Weekday(dt_Date, vbSunday), , vbSunday)
             lbl_S_曜日.Text = "（" & str_曜日 & "）"
         Else
             lbl_S_曜日.Text = ""
@@ -260,7 +260,7 @@ Public Class frm_Schedule_Input
 
         If DTPicker_E_Date.Checked Then
             dt_Date = DTPicker_E_Date.Value.ToShortDateString
-            str_曜日 = WeekdayName(Weekday(dt_Date, vbSunday), , vbSystem)
+            str_曜日 = WeekdayName(Weekday(dt_Date, vbSunday), , vbSunday)
             lbl_E_曜日.Text = "（" & str_曜日 & "）"
         Else
             lbl_E_曜日.Text = ""
@@ -327,7 +327,9 @@ Public Class frm_Schedule_Input
         Dim int_Time_Interval As Integer
         Dim int_Minute As Integer
 
-        '時刻リストを再作成
+        '時刻リストを再作成（入力されている時刻は残す）
+        Dim str_S_Time As String = cmb_S_Time.Text
+        Dim str_E_Time As String = cmb_E_Time.Text
 
         For i = 0 To cmb_S_Time.Items.Count - 1     '開始時刻消去
             cmb_S_Time.Items.RemoveAt(0)
@@ -352,6 +354,8 @@ Public Class frm_Schedule_Input
 
             int_Hour = int_Hour + 1
         Loop
+        cmb_S_Time.Text = str_S_Time
+        cmb_E_Time.Text = str_E_Time
 
     End Sub
 

@@ -12,15 +12,20 @@ Public Class ScheduleTests
     Public Sub Changed_and_deleted_entries_are_saved()
         RunUI(Sub()
                   Dim main = StartApp($"INSERT INTO TC_Schedule VALUES (1, '1', '朝会', '{today}', '09:00', '', '', '');" &
-                                      $"INSERT INTO TC_Schedule VALUES (2, '1', '定例', '{today}', '15:00', '', '', '');")
+                                      $"INSERT INTO TC_Schedule VALUES (2, '1', '定例', '{today}', '15:00', '', '', '');" &
+                                      "INSERT INTO TC_Schedule VALUES (3, '1', '休暇', '2026/01/05', '', '', '', '');" &
+                                      "INSERT INTO TC_Schedule VALUES (4, '1', '出張', '2026/01/06', '', '', '', '');")
                   main.Menu_Display_Schedule.PerformClick()
                   Dim schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
-                  TypeName(schedule.dgv_Schedule, 0, "朝礼")
                   Answer("Yes")
                   ClickCell(schedule.dgv_Schedule, "Delete", 1)
                   Assert.Equal("削除しますか？", Messages.Last())
+                  TypeName(schedule.dgv_Schedule, 0, "朝礼")
+                  schedule.Menu_検索_日付のみ.PerformClick()
+                  Answer("Yes")
+                  ClickCell(schedule.dgv_Schedule, "Delete", 0)          ' deleted from a search: the rest stay
                   schedule.Close()
-                  Assert.Equal({"朝礼"}, Query("SELECT ScheduleName FROM TC_Schedule").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                  Assert.Equal({"出張", "朝礼"}, Query("SELECT ScheduleName FROM TC_Schedule ORDER BY ScheduleName").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
               End Sub)
     End Sub
 
@@ -51,6 +56,9 @@ Public Class ScheduleTests
                   Assert.Equal({"日付のみ"}, names())
                   schedule.Menu_検索_時刻のみ.PerformClick()
                   Assert.Equal({"時刻のみ"}, names())
+                  main.Menu_Schedule_Today.PerformClick()
+                  schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
+                  Assert.Equal({"日付のみ", "両方"}, names())
               End Sub)
     End Sub
 
@@ -61,7 +69,8 @@ Public Class ScheduleTests
                   main.Menu_Display_Schedule.PerformClick()
                   Dim schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
                   InDialog(Of frm_Schedule_Input)(Sub(input)
-                                                      Assert.Equal("会議", input.tbx_ScheduleName.Text)
+                                                      Assert.Equal({"会議", "09:00", "10:00", $"（{Date.Today:dddd}）"},
+                                                                   {input.tbx_ScheduleName.Text, input.cmb_S_Time.Text, input.cmb_E_Time.Text, input.lbl_S_曜日.Text})
                                                       input.DTPicker_S_Date.Value = Date.Now.AddDays(2)
                                                       Answer("OK")
                                                       input.btn_確定.PerformClick()
@@ -71,17 +80,19 @@ Public Class ScheduleTests
                                                       input.btn_確定.PerformClick()
                                                       Assert.True(input.Visible)
                                                       input.tbx_ScheduleName.Text = "定例会議"
-                                                      input.cmb_S_Time.Text = "09:00"
+                                                      input.cmb_S_Time.Text = "09:30"
                                                       input.cmb_E_Time.Text = "11:30"
                                                       input.btn_確定.PerformClick()
                                                   End Sub)
-                  schedule.dgv_Schedule.CurrentCell = schedule.dgv_Schedule("S_Date", 0)
+                  schedule.dgv_Schedule.CurrentCell = schedule.dgv_Schedule("S_Time", 0)
+                  schedule.dgv_Schedule.BeginEdit(True)                 ' Mono edits the cell clicked twice
                   GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                      Invoke(schedule.dgv_Schedule, {New DataGridViewCellEventArgs(3, 0)})
+                      Invoke(schedule.dgv_Schedule, {New DataGridViewCellEventArgs(4, 0)})
+                  schedule.dgv_Schedule.CurrentCell = schedule.dgv_Schedule("Remarks", 0)
                   Assert.Equal({"開始日が終了日より大きくなっています。" & vbCr & "日付を確認してください。",
                                 "スケジュール名が入力されていません。" & vbCr & "スケジュール名は必須入力です。"}, Messages)
                   schedule.Close()
-                  Assert.Equal({"定例会議", today, "09:00", today, "11:30"}, Query("SELECT ScheduleName, S_Date, S_Time, E_Date, E_Time FROM TC_Schedule").Rows(0).ItemArray)
+                  Assert.Equal({"定例会議", today, "09:30", today, "11:30"}, Query("SELECT ScheduleName, S_Date, S_Time, E_Date, E_Time FROM TC_Schedule").Rows(0).ItemArray)
               End Sub)
     End Sub
 
