@@ -901,6 +901,13 @@ Public Class frm_Schedule
 
         Dim chk As Object                                           ' Nullなどのデータ型
 
+        ' 新規行は行（DataRowView）だけを確定する。Mono は新規行のセルを Nothing と読み、EndEdit で次の新規行へ進んで落ちる
+        Dim drv As DataRowView = TryCast(dgv_Schedule.CurrentRow.DataBoundItem, DataRowView)
+        If drv IsNot Nothing AndAlso drv.IsNew Then
+            drv.EndEdit()
+            Exit Sub
+        End If
+
         ' The new-row placeholder and never-set cells give Nothing or DBNull, and there is nothing
         ' to commit.
         chk = dgv_Schedule.CurrentCell.Value
