@@ -144,6 +144,8 @@ Partial Public Class frm_Main
     '-------------------------------- 起動 ----------------------------------------------------
 
     Private Sub frm_Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.AutoSize = False                     ' Mono は AutoSize のフォームでドッキングした子をレイアウトしない
+        NotifyIcon1.Icon = Me.Icon              ' アイコンのない NotifyIcon はトレイに表示されない
         cls_Registry.prc_Set_Registry()         ' 初回はレジストリの既定値を作成
         cls_Registry.prc_Get_Registry()         ' ウィンドウ位置とタイトル
 

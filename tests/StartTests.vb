@@ -17,6 +17,11 @@ Public Class StartTests
                   Assert.Equal("TC_Ringin.wav", main.str_Alarm_File)
                   Assert.StartsWith("試用者 さんの TaskClock   ver. ", main.Text)
                   Assert.Equal(Date.Now.ToString("yyyy/MM/dd"), main.slbl_Today.Text)
+                  Assert.NotNull(main.NotifyIcon1.Icon)                  ' the tray icon can show and be clicked
+                  Dim grid_Width = main.dgv_Task.Width
+                  main.Width += 200
+                  Application.DoEvents()
+                  Assert.Equal(grid_Width + 200, main.dgv_Task.Width)    ' the grid follows the window
               End Sub)
     End Sub
 
