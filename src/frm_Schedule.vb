@@ -79,6 +79,7 @@ Public Class frm_Schedule
 
                 ' DataSourceの指定
                 dgv_Schedule.DataSource = dSet_Schedule.Tables("tbl_Schedule")
+                prc_新規行_追加()
 
                 ' DataGridView レイアウト調整
                 prc_見易さ調整()
@@ -204,6 +205,10 @@ Public Class frm_Schedule
 
         ' 列の自動生成を禁止
         Me.dgv_Schedule.AutoGenerateColumns = False
+
+        ' 新規入力行は DataTable 末尾の空行とする（prc_新規行_追加）。Mono の新規行は AddNew を重ねて空の行を確定し、
+        ' 入力のないまま離れると行を消して落ちる
+        Me.dgv_Schedule.AllowUserToAddRows = False
 
     End Sub
 
@@ -390,6 +395,7 @@ Public Class frm_Schedule
 
         ' DataSourceの指定
         dgv_Schedule.DataSource = dSet_Schedule.Tables("tbl_Schedule")
+        prc_新規行_追加()
 
         ' DataGridView レイアウト調整
         prc_見易さ調整()
@@ -458,6 +464,7 @@ Public Class frm_Schedule
 
         ' Refreshes the key snapshot to match the search result just bound to the grid.
         prc_PKY_保存()
+        prc_新規行_追加()
 
     End Sub
 
@@ -505,6 +512,7 @@ Public Class frm_Schedule
         End Try
 
         prc_PKY_保存()
+        prc_新規行_追加()
 
     End Sub
 
@@ -769,7 +777,7 @@ Public Class frm_Schedule
                 ' A saved row's key is read before RemoveAt, because the row index no longer
                 ' points to it afterwards.
                 If IsDBNull(dgv_Schedule.Item("PKY", sel_Row).Value) Then
-                    dgv_Schedule.Rows.RemoveAt(sel_Row)               ' DataGridViewから当該行を削除
+                    CType(dgv_Schedule.Rows(sel_Row).DataBoundItem, DataRowView).Delete()   ' Mono の Rows.RemoveAt は DataTable の行を残す
                 Else
                     int_PKY = Int(dgv_Schedule.Item("PKY", sel_Row).Value)
                     dgv_Schedule.Rows.RemoveAt(sel_Row)               ' DataGridViewから当該行を削除
@@ -781,6 +789,7 @@ Public Class frm_Schedule
                     prc_tbl_Schedule_データ取得()
                     ' DataSourceの指定
                     dgv_Schedule.DataSource = dSet_Schedule.Tables("tbl_Schedule")
+                    prc_新規行_追加()
 
                 End If
 
@@ -901,11 +910,9 @@ Public Class frm_Schedule
 
         Dim chk As Object                                           ' Nullなどのデータ型
 
-        ' 新規行は行（DataRowView）だけを確定する。Mono は新規行のセルを Nothing と読み、EndEdit で次の新規行へ進んで落ちる
-        Dim drv As DataRowView = TryCast(dgv_Schedule.CurrentRow.DataBoundItem, DataRowView)
-        If drv IsNot Nothing AndAlso drv.IsNew Then
-            drv.EndEdit()
-            Exit Sub
+        ' 末尾の空行（新規入力行）に値が入ったら、次の空行を足す
+        If e.RowIndex = dgv_Schedule.Rows.Count - 1 Then
+            prc_新規行_追加()
         End If
 
         ' The new-row placeholder and never-set cells give Nothing or DBNull, and there is nothing
@@ -927,6 +934,15 @@ Public Class frm_Schedule
             CType(dgv_Schedule.CurrentRow.DataBoundItem, DataRowView).EndEdit()
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' DataTable の末尾に空行を足し、新規入力行とする。保存（prc_ＤＢに追加）もチェックも最終行を除く。
+    ''' 読み込みと PKY の控え（prc_PKY_保存）の後で呼ぶ。
+    ''' </summary>
+    Private Sub prc_新規行_追加()
+        Dim tbl As DataTable = CType(dgv_Schedule.DataSource, DataTable)
+        tbl.Rows.Add(tbl.NewRow())
     End Sub
 
     ''' <summary>
@@ -1101,7 +1117,7 @@ Public Class frm_Schedule
 
         bln_エラー有り = False                  ' エラーの初期設定
 
-        For int_Row As Integer = 0 To (dgv_Schedule.NewRowIndex - 1)
+        For int_Row As Integer = 0 To dgv_Schedule.Rows.Count - 2
             If dgv_Schedule.Rows(int_Row).IsNewRow Then
                 Exit Sub
             End If
@@ -1236,7 +1252,7 @@ Public Class frm_Schedule
 
         bln_エラー有り = False                  ' エラーの初期設定
 
-        For int_Row As Integer = 0 To dgv_Schedule.NewRowIndex - 1        ' 新規行 手前まで
+        For int_Row As Integer = 0 To dgv_Schedule.Rows.Count - 2        ' 新規行 手前まで
 
             ' 終了日が入力されている場合、開始日との大小をチェック
             If (Not IsDBNull(dgv_Schedule.Item(5, int_Row)) _
@@ -1290,7 +1306,7 @@ Public Class frm_Schedule
 
         bln_エラー有り = False                  ' エラーの初期設定
 
-        For int_Row As Integer = 0 To dgv_Schedule.NewRowIndex - 1        ' 新規行 手前まで
+        For int_Row As Integer = 0 To dgv_Schedule.Rows.Count - 2        ' 新規行 手前まで
 
             If (Not IsDBNull(dgv_Schedule.Item(3, int_Row)) _
                         AndAlso dgv_Schedule.Item(3, int_Row).Value.ToString() <> "") _

@@ -40,7 +40,7 @@ Public Class ScheduleTests
                                       $"INSERT INTO TC_Schedule VALUES (4, '1', '連休', '{day(1)}', '09:00', '{day(3)}', '', '');" &
                                       $"INSERT INTO TC_Schedule VALUES (5, '1', '来週', '{day(7)}', '10:00', '', '', '');")
                   Dim schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
-                  Dim names = Function() schedule.dgv_Schedule.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("ScheduleName").Value)).ToArray()
+                  Dim names = Function() schedule.dgv_Schedule.Rows.Cast(Of DataGridViewRow).Take(schedule.dgv_Schedule.Rows.Count - 1).Select(Function(r) CStr(r.Cells("ScheduleName").Value)).ToArray()
                   Dim pick = Sub(first As Integer, last As Integer)
                                  schedule.MonthCalendar1.SetSelectionRange(Date.Today.AddDays(first), Date.Today.AddDays(last))
                                  GetType(MonthCalendar).GetMethod("OnDateSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
@@ -59,6 +59,32 @@ Public Class ScheduleTests
                   main.Menu_Schedule_Today.PerformClick()
                   schedule = Global.TaskClock.My.MyProject.Forms.frm_Schedule
                   Assert.Equal({"日付のみ", "両方"}, names())
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Entries_typed_one_after_another_into_the_new_row_are_saved_and_an_unsaved_one_can_be_deleted()
+        RunUI(Sub()
+                  Dim main = StartApp($"INSERT INTO TC_Schedule VALUES (1, '1', '朝会', '{today}', '09:00', '', '', '');")
+                  main.Menu_Display_Schedule.PerformClick()
+                  Dim grid = Global.TaskClock.My.MyProject.Forms.frm_Schedule.dgv_Schedule
+                  For Each name In {"会議", "面談", "取消"}
+                      Dim row = grid.Rows.Count - 1                         ' the blank row at the end
+                      TypeName(grid, row, name)
+                      Assert.Equal(name, grid("ScheduleName", row).Value)
+                      InDialog(Of frm_Schedule_Input)(Sub(input)
+                                                          input.cmb_S_Time.Text = "13:00"
+                                                          input.btn_確定.PerformClick()
+                                                      End Sub)
+                      grid.CurrentCell = grid("S_Time", row)
+                      GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                          Invoke(grid, {New DataGridViewCellEventArgs(4, row)})
+                  Next
+                  Answer("Yes")
+                  ClickCell(grid, "Delete", 3)
+                  Assert.Equal({"朝会", "会議", "面談", Nothing}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(IsDBNull(r.Cells(2).Value), Nothing, r.Cells(2).Value)))
+                  grid.FindForm().Close()
+                  Assert.Equal({"会議|13:00", "朝会|09:00", "面談|13:00"}, Query("SELECT ScheduleName || '|' || S_Time FROM TC_Schedule ORDER BY ScheduleName").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
               End Sub)
     End Sub
 
