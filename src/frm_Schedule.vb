@@ -207,7 +207,7 @@ Public Class frm_Schedule
         Me.dgv_Schedule.AutoGenerateColumns = False
 
         ' 新規入力行は DataTable 末尾の空行とする（prc_新規行_追加）。Mono の新規行は AddNew を重ねて空の行を確定し、
-        ' 入力のないまま離れると行を消して落ちる
+        ' 入力のないまま同じ行の別のセルへ移ると例外で落ちる
         Me.dgv_Schedule.AllowUserToAddRows = False
 
     End Sub
