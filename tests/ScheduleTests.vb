@@ -8,6 +8,14 @@ Public Class ScheduleTests
         grid.EndEdit()
     End Sub
 
+    ' A double click on a cell as Mono gives it: the cell goes into editing, then CellDoubleClick.
+    Private Shared Sub DoubleClickCell(grid As DataGridView, column As String, row As Integer)
+        grid.CurrentCell = grid(column, row)
+        grid.BeginEdit(True)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, row)})
+    End Sub
+
     <Fact>
     Public Sub Changed_and_deleted_entries_are_saved()
         RunUI(Sub()
@@ -76,9 +84,7 @@ Public Class ScheduleTests
                                                           input.cmb_S_Time.Text = "13:00"
                                                           input.btn_確定.PerformClick()
                                                       End Sub)
-                      grid.CurrentCell = grid("S_Time", row)
-                      GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                          Invoke(grid, {New DataGridViewCellEventArgs(4, row)})
+                      DoubleClickCell(grid, "S_Time", row)
                   Next
                   Answer("Yes")
                   ClickCell(grid, "Delete", 3)
@@ -110,10 +116,7 @@ Public Class ScheduleTests
                                                       input.cmb_E_Time.Text = "11:30"
                                                       input.btn_確定.PerformClick()
                                                   End Sub)
-                  schedule.dgv_Schedule.CurrentCell = schedule.dgv_Schedule("S_Time", 0)
-                  schedule.dgv_Schedule.BeginEdit(True)                 ' Mono edits the cell clicked twice
-                  GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                      Invoke(schedule.dgv_Schedule, {New DataGridViewCellEventArgs(4, 0)})
+                  DoubleClickCell(schedule.dgv_Schedule, "S_Time", 0)
                   schedule.dgv_Schedule.CurrentCell = schedule.dgv_Schedule("Remarks", 0)
                   Assert.Equal({"開始日が終了日より大きくなっています。" & vbCr & "日付を確認してください。",
                                 "スケジュール名が入力されていません。" & vbCr & "スケジュール名は必須入力です。"}, Messages)
