@@ -374,7 +374,7 @@ Public Class frm_Schedule
         Dim S_Weekday As String
         Dim E_Weekday As String
 
-        ' Rows.Count includes the new-row placeholder, so 1 means no real rows and nothing to
+        ' Rows.Count includes the blank new-entry row, so 1 means no real rows and nothing to
         ' save.
         If dgv_Schedule.Rows.Count > 1 Then
             prc_Check_and_Update()
@@ -700,7 +700,7 @@ Public Class frm_Schedule
         val = dgv_Schedule.Item("ScheduleName", sel_Row).Value
 
         ' The name column is always clickable. Any other cell requires the row to have a name
-        ' first. Val is Nothing on the new-row placeholder.
+        ' first. Val is DBNull on the blank new-entry row.
         If dgv_Schedule.Columns(sel_Col).Name = "ScheduleName" _
             OrElse Not val Is Nothing AndAlso Not IsDBNull(dgv_Schedule.Item("ScheduleName", sel_Row).Value) Then
             ' 処理継続
@@ -915,7 +915,7 @@ Public Class frm_Schedule
             prc_新規行_追加()
         End If
 
-        ' The new-row placeholder and never-set cells give Nothing or DBNull, and there is nothing
+        ' The blank new-entry row and never-set cells give Nothing or DBNull, and there is nothing
         ' to commit.
         chk = dgv_Schedule.CurrentCell.Value
         If chk Is Nothing OrElse IsDBNull(dgv_Schedule.CurrentCell.Value) Then
