@@ -22,13 +22,10 @@ Public Class cls_DB_BackupRestore
                     file1 = .FolderBrowserDialog1.SelectedPath & "\TC_DB.accdb"
                     file2 = CurDir() & "\" & "TC_DB.accdb"
                     cls_Registry.str_BackupPath = .FolderBrowserDialog1.SelectedPath
-                    ' File.Copy without the overwrite flag throws if the target exists, so an
-                    ' earlier backup in the same folder is deleted first.
-                    If System.IO.File.Exists(file1) = True Then
-                        System.IO.File.Delete(file1)
-                    End If
+                    ' An earlier backup in the same folder is overwritten only by a copy that
+                    ' succeeds; a failed copy leaves it in place.
                     '　ファイルをコピー
-                    System.IO.File.Copy(file2, file1)
+                    System.IO.File.Copy(file2, file1, True)
                     MessageBox.Show("ＤＢをバックアップしました。", "TaskClock")
 
                     '　Regipstry に記録
@@ -46,6 +43,7 @@ Public Class cls_DB_BackupRestore
 
         Catch ex As Exception
             Debug.WriteLine("▼ 例外発生 ▼ cls_DB_BackupRestore：prc_db_Backup" & Chr(13) & ex.Message)
+            MessageBox.Show("ＤＢのバックアップに失敗しました。" & vbCr & ex.Message, "TaskClock")
         End Try
     End Sub
     ''' <summary>
@@ -106,6 +104,7 @@ Public Class cls_DB_BackupRestore
             End With
         Catch ex As Exception
             Debug.WriteLine("▼ 例外発生 ▼ cls_DB_BackupRestore：prc_db_Restore" & Chr(13) & ex.Message)
+            MessageBox.Show("ＤＢのリストアに失敗しました。" & vbCr & ex.Message, "TaskClock")
         End Try
     End Sub
 

@@ -60,9 +60,8 @@ Public Class cls_Registry
                 If .regkey.GetValue("Install_Path") Is Nothing Then
                     .regkey.SetValue("Install_Path", .str_Install_Path)
                 End If
-                ' Because it is set only when absent, "Version" keeps the version that first ran,
-                ' not the current one.
-                If .regkey.GetValue("Version") Is Nothing Then
+                ' "Version" follows the running version, so the title shows it after an upgrade.
+                If .regkey.GetValue("Version") <> .str_TC_Version Then
                     .regkey.SetValue("Version", .str_TC_Version)
                 End If
                 If .regkey.GetValue("FirstRun") Is Nothing Then

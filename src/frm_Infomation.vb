@@ -350,8 +350,8 @@ Public Class frm_Infomation
         Next
     End Sub
     ''' <summary>
-    ''' Resets the second and third sizes each call, so only screens present now are filled. Only
-    ''' counts of 2 or 3 fill them.
+    ''' Resets the second and third sizes each call, so only screens present now are filled. A count
+    ''' of 2 fills the second, and 3 or more fill both.
     ''' </summary>
     Private Sub prc_Get_Screen_Resolution()
         primaryWidth = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
@@ -366,7 +366,7 @@ Public Class frm_Infomation
             Case 2
                 secondaryWidth = monitors(1).Bounds.Width
                 secondaryHeight = monitors(1).Bounds.Height
-            Case 3
+            Case Is >= 3
                 secondaryWidth = monitors(1).Bounds.Width
                 secondaryHeight = monitors(1).Bounds.Height
                 thirdWidth = monitors(2).Bounds.Width
@@ -434,6 +434,7 @@ Public Class frm_Infomation
                     & "   容量=" & driveSize _
                     & "   空き容量=" & driveFreeSpace
             End If
+            drive.Dispose()
         Next
     End Sub
     ''' <summary>

@@ -18,7 +18,9 @@ Public Class frm_Live_Update
         Call prc_Check_Connection()
         Call prc_Get_Local_Version()
         Call prc_Get_Server_Version()
-        If str_Server_Version > str_Local_Version Then
+        If str_Server_Version Is Nothing Then       ' 取得できなかった時は ERR_11／ERR_12 のメッセージを残す
+            btn_Execute.Enabled = False
+        ElseIf New Version(str_Server_Version) > New Version(str_Local_Version) Then      ' 1.10 は 1.9 より新しい
             lbl_msg.Text = "最新版の Task Clock が見つかりました。" & vbCr & "アップデートできます。" & vbCr & vbCr & "現在 ver. " &
                               str_Local_Version & vbCr & "最新 ver. " & str_Server_Version
             btn_Execute.Enabled = True
@@ -52,7 +54,7 @@ Public Class frm_Live_Update
         End Try
         Try
             Dim sr As New StreamReader(File_Name, Encoding.Default)
-            str_Server_Version = sr.ReadToEnd()
+            str_Server_Version = sr.ReadToEnd().Trim()     ' 末尾の改行を除く
             sr.Close()
             System.IO.File.Delete(File_Name)
         Catch ex As Exception
@@ -88,6 +90,8 @@ Public Class frm_Live_Update
             cls_Registry.regkey.Close()
 
         Catch ex As Exception
+            ' 入れ替えられなかった時は、元のプログラムを元の名前に戻す
+            If Not System.IO.File.Exists(CurDir() & "\TaskClock.exe") AndAlso System.IO.File.Exists(CurDir() & "\TaskClock_Old.exe") Then My.Computer.FileSystem.RenameFile(CurDir() & "\TaskClock_Old.exe", "TaskClock.exe")
             lbl_msg.Text = "［ERR_22］" & vbCr & "プログラム入れ替えに失敗しました。" & vbCr & "サンプル開発社にご連絡ください。" & vbCr & "Msg=" & ex.Message
             Exit Sub
         End Try

@@ -17,6 +17,11 @@ Public Class MenuTests
                   Assert.Equal("ＤＢをバックアップしました。", Messages.Last())
                   Assert.True(File.Exists(Path.Combine(folder, "TC_DB.accdb")))
                   Assert.Equal(folder, Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\TC").GetValue("Backup_Path"))
+                  File.Move("TC_DB.accdb", "TC_DB.moved")             ' a copy that fails keeps the earlier backup
+                  Answer("OK", "OK")
+                  main.Menu_DB_Backup.PerformClick()
+                  File.Move("TC_DB.moved", "TC_DB.accdb")
+                  Assert.True(File.Exists(Path.Combine(folder, "TC_DB.accdb")))
 
                   SQLite_NonQuery("UPDATE TC_Task SET TaskName = '変更後' WHERE ID = 1")
                   Answer("OK", "OK")
@@ -25,6 +30,11 @@ Public Class MenuTests
                   Assert.Equal("会議", main.dgv_Task("TaskName", 0).Value)
                   Assert.Equal(2, main.dgv_Task.RowCount)
                   Assert.True(File.Exists("TC_DB_old.accdb"))
+
+                  File.WriteAllText(Path.Combine(folder, "TC_DB.accdb"), "not a database")
+                  Answer("OK", "OK")
+                  main.Menu_DB_Restore.PerformClick()
+                  Assert.StartsWith("ＤＢのリストアに失敗しました。", Messages.Last())
               End Sub)
     End Sub
 
