@@ -379,6 +379,8 @@ Public Class frm_Excel_Import
             lbl_Msg.Text = ""        '　インポートからのメッセージをクリア
             bln_Is_Excel_Filled = False
             bln_Is_TaskClock_Filled = False
+            btn_Import.Enabled = False
+            chk_Is_Header.Enabled = False
         End If
 
         '　ファイル選択ダイアログの表示
@@ -445,6 +447,7 @@ Public Class frm_Excel_Import
         sheet_excel = CType(book_excel.Worksheets(1), 
         Excel.Worksheet)
         r = sheet_excel.UsedRange
+        sheet_excel.Activate()      ' 別のシートが開いたまま保存されていても、このシートの最終セルを選ぶ
         sheet_excel.Cells.SpecialCells(Microsoft.Office.Interop.Excel.XlCellType.xlCellTypeLastCell).Select()
         ' The last cell can lie below the data when empty rows still carry formatting. Those rows
         ' come through as all "" and fail the required-field check on import.
@@ -578,8 +581,8 @@ Public Class frm_Excel_Import
         ' 列インデックスを取得 
         TC_Col = ht.ColumnIndex
 
-        ' ドロップ位置がグリッドのセルでない場合
-        If TC_Col < 0 Then
+        ' ドロップ位置がグリッドのセルでない場合、または対応付けのセルから始めたドラッグ（ゴミ箱用）の場合
+        If TC_Col < 0 OrElse drag_Chr = "Trash" Then
             Exit Sub
         End If
 
@@ -656,7 +659,8 @@ Public Class frm_Excel_Import
 
     Private Sub pct_Trash_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pct_Trash.DragDrop
 
-        If drag_Chr <> "Trash" Then
+        ' A press beside the cells gives -1, which names no field.
+        If drag_Chr <> "Trash" OrElse trash_Col < 0 Then
             Exit Sub
         End If
 
@@ -868,6 +872,8 @@ Public Class frm_Excel_Import
         If TC_Row < 0 Then
             MessageBox.Show("インポートする行がありません。", "Task Clock")
             bln_Error_Exist = True
+            dgv_TaskClock.Rows.Add()        ' 対応付けの行を戻す
+            prc_Saved_Restore()
         End If
 
     End Sub
@@ -947,12 +953,14 @@ Public Class frm_Excel_Import
             If fnc_Is_Date(dgv_TaskClock("StartDate", TC_Row).Value.ToString) = False Then    '　「開始日」のエラー
                 MessageBox.Show(msg_row.ToString & " 行目：開始日がエラーです。", "Task Clock")
                 bln_Error_Exist = True
+                prc_Saved_Restore()
                 Exit Sub
             End If
             If idx_StartTime <> -1 Then
                 If fnc_Is_Time(dgv_TaskClock("StartTime", TC_Row).Value.ToString) = False Then    '　「開始時刻」のエラー
                     MessageBox.Show(msg_row.ToString & " 行目：開始時刻がエラーです。", "Task Clock")
                     bln_Error_Exist = True
+                    prc_Saved_Restore()
                     Exit Sub
                 End If
             End If
@@ -960,6 +968,7 @@ Public Class frm_Excel_Import
                 If fnc_Is_Date(dgv_TaskClock("StopDate", TC_Row).Value.ToString) = False Then    '　「終了日」のエラー
                     MessageBox.Show(msg_row.ToString & " 行目：終了日がエラーです。", "Task Clock")
                     bln_Error_Exist = True
+                    prc_Saved_Restore()
                     Exit Sub
                 End If
             End If
@@ -967,6 +976,7 @@ Public Class frm_Excel_Import
                 If fnc_Is_Time(dgv_TaskClock("StopTime", TC_Row).Value.ToString) = False Then    '　「終了時刻」のエラー
                     MessageBox.Show(msg_row.ToString & " 行目：終了時刻がエラーです。", "Task Clock")
                     bln_Error_Exist = True
+                    prc_Saved_Restore()
                     Exit Sub
                 End If
             End If
@@ -974,6 +984,7 @@ Public Class frm_Excel_Import
                 If fnc_Is_Time(dgv_TaskClock("Elapse", TC_Row).Value.ToString) = False Then    '　「経過時間」のエラー
                     MessageBox.Show(msg_row.ToString & " 行目：経過時間がエラーです。", "Task Clock")
                     bln_Error_Exist = True
+                    prc_Saved_Restore()
                     Exit Sub
                 End If
             End If
@@ -1011,7 +1022,7 @@ Public Class frm_Excel_Import
                     "終了時刻、または経過時間がないと自動計算できません。", "Task Clock")
                     bln_Error_Exist = True
                     prc_Saved_Restore()
-
+                    Exit Sub
                 Case 4
                     MessageBox.Show("［ERR-04］" & vbCr & msg_row.ToString & " 行目：" & vbCr &
                        "終了時刻は入力されていますが、" & vbCr & "開始時刻、終了日、経過時間のいずれかが未入力です。" & vbCr &
@@ -1026,6 +1037,7 @@ Public Class frm_Excel_Import
                     "開始時刻、または経過時間がないと自動計算できません。", "Task Clock")
                     bln_Error_Exist = True
                     prc_Saved_Restore()
+                    Exit Sub
             End Select
 
         Next TC_Row
@@ -1064,7 +1076,7 @@ Public Class frm_Excel_Import
         Dim check_date As DateTime
         Dim head_5 As Integer
 
-        If dgv_TaskClock("StopDate", TC_Row).Value = "" Then
+        If prm_txt = "" Then        ' 未入力の終了日はチェックしない（開始日は必須項目で確認済み）
             Return True
         End If
 
@@ -1102,9 +1114,7 @@ Public Class frm_Excel_Import
 
         Dim check_time As DateTime
 
-        If dgv_TaskClock("StartTime", TC_Row).Value = "" OrElse
-         dgv_TaskClock("StopTime", TC_Row).Value = "" OrElse
-         dgv_TaskClock("Elapse", TC_Row).Value = "" Then
+        If prm_txt = "" Then        ' 未入力の時刻はチェックしない
             Return True
         End If
 

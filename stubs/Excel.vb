@@ -84,6 +84,10 @@ Namespace Microsoft.Office.Interop.Excel
                 Return New Range(Me, 1, 1)
             End Get
         End Property
+
+        ' Brings the sheet to the front of Excel's window; the stand-in shows no window.
+        Public Sub Activate()
+        End Sub
     End Class
 
     ' A cell of a sheet, by its 1-based row and column.
