@@ -303,7 +303,7 @@ Partial Public Class frm_Main
     Private Sub ContextMenu_Task_Opened() Handles ContextMenu_Task.Opened
         ' タスクのステータスに応じたメニュー項目の有効設定
 
-        If dgv_Task("MyWatch", dgv_myRow).Value = "■" Then
+        If dgv_Task("MyWatch", dgv_myRow).Value = "■" OrElse dgv_Task("MyWatch", dgv_myRow).Value = "△" Then   ' 計測中・一時停止中のタスクは削除しない
             ContextMenu_タスクの追加.Enabled = True
             ContextMenu_タスクの削除.Enabled = False
             ContextMenu_削除の取り消し.Enabled = False
@@ -415,8 +415,8 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub ContextMenu_削除の取り消し_Click(sender As Object, e As EventArgs) Handles ContextMenu_削除の取り消し.Click
-        is_RowStateChanged_Ignore = True
         If dgv_Task("Status", dgv_myRow).Value <> "削除" Then Exit Sub   ' 多重削除を防ぐ
+        is_RowStateChanged_Ignore = True
         dgv_Task("Status", dgv_myRow).Value = String.Empty
         For i = 0 To dgv_Task.Columns.Count - 1 ' 背景色を戻す
             dgv_Task(i, dgv_myRow).Style.BackColor = Color.White

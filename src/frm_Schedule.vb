@@ -620,7 +620,7 @@ Public Class frm_Schedule
         prc_見易さ調整()
 
         ' 次の項目にCursorの移動
-        If sel_Col = 7 Then
+        If sel_Col >= 7 Then        ' 備考、削除ボタンの次はスケジュール名
             dgv_Schedule.Item(2, sel_Row).Selected = True
         Else
             dgv_Schedule.Item(sel_Col + 1, sel_Row).Selected = True

@@ -196,7 +196,7 @@ Public Class frm_Schedule_Input
         '日付のいずれも入力されている 場合
         If DTPicker_S_Date.Checked = True AndAlso DTPicker_E_Date.Checked = True Then
             '開始日、終了日のチェック
-            If DTPicker_S_Date.Value.ToShortDateString > DTPicker_E_Date.Value.ToShortDateString Then
+            If DTPicker_S_Date.Value.Date > DTPicker_E_Date.Value.Date Then
                 MessageBox.Show("開始日が終了日より大きくなっています。" & Chr(13) & "日付を確認してください。", "Task Clock")
                 bln_Error_Exists = True
                 Exit Sub

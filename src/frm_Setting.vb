@@ -45,8 +45,8 @@ Public Class frm_Setting
         str_SQL = "Select * From TC_Setting Where UserID = ? "
         Dim db_Com As New OleDbCommand(str_SQL, db_Connect)
         db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = frm_Main.str_UserID
-        ' The connection is shared by the whole form and left open after use. It is opened only
-        ' when currently closed.
+        ' The connection is shared by the whole form and stays open until the form closes. It is
+        ' opened only when currently closed.
         If db_Connect.State.ToString = "Closed" Then
             db_Connect.Open()
         End If
@@ -158,14 +158,16 @@ Public Class frm_Setting
                                          MessageBoxDefaultButton.Button1)
 
             ' Answering No lets the window close with neither the settings nor the window position
-            ' saved.
+            ' saved. Yes with a value that fails its check keeps the window open.
             If result = DialogResult.Yes Then
                 '再生停止
                 AxWindowsMediaPlayer1.Ctlcontrols.stop()
                 prc_保存_終了()
+                e.Cancel = bln_Error_Exist
             End If
 
         End If
+        If Not e.Cancel Then db_Connect.Close()
     End Sub
 
     Private Sub cmd_File_Browse_Click(sender As Object, e As EventArgs) Handles cmd_File_Browse.Click
@@ -560,7 +562,7 @@ Public Class frm_Setting
             ' INSERT
             str_SQL = "Insert Into TC_Setting VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
             db_Com = New OleDbCommand(str_SQL, db_Connect)
-            db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = "1"
+            db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = frm_Main.str_UserID
             db_Com.Parameters.Add("@Set_Name", OleDbType.WChar, 30).Value = "Schedule_Display"
             db_Com.Parameters.Add("@Set_YesNo", OleDbType.WChar, 3).Value = "1"
             db_Com.Parameters.Add("@Set_Integer1", OleDbType.SmallInt, 3).Value = 0

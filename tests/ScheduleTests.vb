@@ -106,6 +106,14 @@ Public Class ScheduleTests
                                                       input.DTPicker_S_Date.Value = Date.Now.AddDays(2)
                                                       Answer("OK")
                                                       input.btn_確定.PerformClick()
+                                                      Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                                                      Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")  ' 1/5/2027 sorts before 12/20/2026 as text
+                                                      input.DTPicker_S_Date.Value = New Date(2027, 1, 5)
+                                                      input.DTPicker_E_Date.Value = New Date(2026, 12, 20)
+                                                      Answer("OK")
+                                                      input.btn_確定.PerformClick()
+                                                      Threading.Thread.CurrentThread.CurrentCulture = culture
+                                                      input.DTPicker_E_Date.Value = Date.Now
                                                       input.DTPicker_S_Date.Value = Date.Now
                                                       input.tbx_ScheduleName.Text = "　"
                                                       Answer("OK")
@@ -119,7 +127,12 @@ Public Class ScheduleTests
                   DoubleClickCell(schedule.dgv_Schedule, "S_Time", 0)
                   schedule.dgv_Schedule.CurrentCell = schedule.dgv_Schedule("Remarks", 0)
                   Assert.Equal({"開始日が終了日より大きくなっています。" & vbCr & "日付を確認してください。",
+                                "開始日が終了日より大きくなっています。" & vbCr & "日付を確認してください。",
                                 "スケジュール名が入力されていません。" & vbCr & "スケジュール名は必須入力です。"}, Messages)
+                  Answer("No")
+                  ClickCell(schedule.dgv_Schedule, "Delete", 0)          ' a double click on 削除, its prompt cancelled
+                  InDialog(Of frm_Schedule_Input)(Sub(input) input.btn_Cansel.PerformClick())
+                  DoubleClickCell(schedule.dgv_Schedule, "Delete", 0)
                   schedule.Close()
                   Assert.Equal({"定例会議", today, "09:30", today, "11:30"}, Query("SELECT ScheduleName, S_Date, S_Time, E_Date, E_Time FROM TC_Schedule").Rows(0).ItemArray)
               End Sub)

@@ -20,6 +20,9 @@ Public Class SettingTests
                                                For Each box In {setting.tbx_Minimum_Seconds, setting.tbx_Elapse_Days, setting.tbx_Alarm_File}
                                                    Assert.Equal(Color.Tomato, box.BackColor)
                                                Next
+                                               Answer("Yes", "OK", "OK", "OK")
+                                               setting.Close()
+                                               Assert.True(setting.Visible)          ' Yes with bad values keeps it open
                                                Answer("No")
                                                setting.Close()
                                            End Sub)
@@ -32,7 +35,8 @@ Public Class SettingTests
     <Fact>
     Public Sub Saved_settings_are_there_after_a_new_start_and_change_logging_and_the_shortcut()
         RunUI(Sub()
-                  Dim main = StartApp()
+                  Dim main = StartApp("UPDATE TC_User SET UserID = '2'; UPDATE TC_Setting SET UserID = '2'; UPDATE TC_Task SET UserID = '2';" &
+                                      "DELETE FROM TC_Setting WHERE Set_Name = 'Schedule_Display';")     ' a user other than 1, without the row
                   InDialog(Of frm_Setting)(Sub(setting)
                                                setting.cbx_ログ記録.Checked = True
                                                setting.tbx_Minimum_Seconds.Text = "30"
@@ -51,6 +55,7 @@ Public Class SettingTests
                   Assert.Equal(30, main.int_Minimum_Rec_Seconds)
                   Assert.True(main.bln_Log_Delete_Yes)
                   Assert.Equal(20, main.int_Elapse_Days)
+                  Assert.Equal("0", Query("SELECT Set_YesNo FROM TC_Setting WHERE UserID = '2' AND Set_Name = 'Schedule_Display'").Rows(0)(0))
                   ClickCell(main.dgv_Task, "MyWatch", 0)
                   ClickCell(main.dgv_Task, "MyWatch", 0)
                   Assert.Equal(0, Query("SELECT * FROM TC_Log").Rows.Count)

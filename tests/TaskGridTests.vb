@@ -14,6 +14,11 @@ Public Class TaskGridTests
                   Assert.True(main.cmb_Interval.Visible)
                   main.cmb_Interval.SelectedItem = "15"
                   Assert.Equal("15", main.dgv_Task("Alarm_Interval", 0).Value)
+                  ClickCell(main.dgv_Task, "MyWatch", 0)                ' timed, then paused: it can't be deleted
+                  ClickCell(main.dgv_Task, "MyWatch", 0, MouseButtons.Right)
+                  main.ContextMenu_Watch_Pause.PerformClick()
+                  ClickCell(main.dgv_Task, "TaskName", 0, MouseButtons.Right)
+                  Assert.False(main.ContextMenu_タスクの削除.Enabled)
                   main.Menu_終了.PerformClick()
 
                   Dim row = Query("SELECT * FROM TC_Task WHERE TaskID = '003'").Rows(0)
