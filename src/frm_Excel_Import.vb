@@ -1164,7 +1164,7 @@ Public Class frm_Excel_Import
                 '　TaskClock（TC_Log）テーブルに挿入
                 str_SQL = "Insert  Into  TC_Log  Values(?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
                 db_Command = New OleDbCommand(str_SQL, frm_Main.db_Connect)
-                db_Command.Parameters.Add("@ID", OleDbType.WChar).Value = str_UserID
+                db_Command.Parameters.Add("@UserID", OleDbType.WChar).Value = str_UserID
                 db_Command.Parameters.Add("@Target", OleDbType.WChar).Value = str_Target
                 ' The sizes match the lengths produced upstream: 10 for dates, 5 for times, and
                 ' 255 for names and comments.

@@ -48,7 +48,7 @@ Public Class frm_Infomation
     Dim color_Background As Color = Color.WhiteSmoke
     Public formOpacity As Single = 0.9
 
-    Private Sub frm_VersionInfo_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frm_Infomation_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Grid setup runs before rows are added, so RowTemplate.Height applies to every row. Rows
         ' must be prepared before the hardware values are stored into them.
         prc_Set_dgv()

@@ -449,7 +449,7 @@ Partial Public Class frm_Main
         dgv_Task("MyWatch", dgv_MyWatch_Clicked_Row).Style.BackColor = Color.Black
     End Sub
 
-    Private Sub ContextMenu_Watch_Restart_Click(sender As Object, e As EventArgs) Handles ContextMenu_Watch_Resume.Click
+    Private Sub ContextMenu_Watch_Resume_Click(sender As Object, e As EventArgs) Handles ContextMenu_Watch_Resume.Click
 
         dt_Resume_DateTime = DateTime.Now   ' 再開時刻
         lng_Pause_Seconds += DateDiff(DateInterval.Second, dt_Pause_DateTime, dt_Resume_DateTime)

@@ -100,7 +100,7 @@ Partial Public Class frm_Main
     Public Log_Location_Y As Integer
     Public Log_Size_W As Integer
     Public Log_Size_H As Integer
-    Public Main_Location As Integer
+    Public Main_Location_X As Integer
     Public Main_Location_Y As Integer
     Public Main_Size_W As Integer
     Public Main_Size_H As Integer
@@ -459,7 +459,6 @@ Partial Public Class frm_Main
         frm_License_Info.ShowDialog()
     End Sub
 
-    ' 操作マニュアル（プログラムと同じフォルダーの PDF）を既定のビューアーで開く
     ' ライブアップデートはライセンスが登録されている場合のみ
     Private Sub Menu_LiveUpdate_Click(sender As Object, e As EventArgs) Handles Menu_LiveUpdate.Click
         If fnc_LicenseHold() <> "Genuine" Then
@@ -473,6 +472,7 @@ Partial Public Class frm_Main
         Me.Invoke(New MethodInvoker(Sub() frm_Live_Update.ShowDialog(Me)))   ' 画面はメインウィンドウのスレッドで
     End Sub
 
+    ' 操作マニュアル（プログラムと同じフォルダーの PDF）を既定のビューアーで開く
     Private Sub Menu_Manual_Click(sender As Object, e As EventArgs) Handles Menu_Manual.Click
         Dim str_Manual As String = System.IO.Path.Combine(Application.StartupPath, "TaskClock_Manual.pdf")
         Try
@@ -508,20 +508,20 @@ Partial Public Class frm_Main
             Case "MyWatch"
                 prc_MyWatch_Click(e)
             Case "Alarm_Minutes"
-                prc_ComboBox_Show(cmb_Minutes, e)
+                fnc_ComboBox_Show(cmb_Minutes, e)
             Case "Alarm_Time"
                 prc_Get_Near_Time()
-                If prc_ComboBox_Show(cmb_Time, e) AndAlso cmb_Time.SelectedIndex <> cmb_Time_Index Then
+                If fnc_ComboBox_Show(cmb_Time, e) AndAlso cmb_Time.SelectedIndex <> cmb_Time_Index Then
                     is_Key_UpDown = True                ' 項目の設定ではセルに書き込まない
                     cmb_Time.SelectedIndex = cmb_Time_Index
                 End If
             Case "Alarm_Interval"
-                prc_ComboBox_Show(cmb_Interval, e)
+                fnc_ComboBox_Show(cmb_Interval, e)
         End Select
     End Sub
 
     ' 入力可能な行のアラームセルの上にコンボボックスを表示する
-    Private Function prc_ComboBox_Show(cmb As ComboBox, e As MouseEventArgs) As Boolean
+    Private Function fnc_ComboBox_Show(cmb As ComboBox, e As MouseEventArgs) As Boolean
         If e.Button <> MouseButtons.Left OrElse dgv_Task.Rows(HTI.RowIndex).ReadOnly Then Return False
         dgv_myRow = HTI.RowIndex
         dgv_myCol = HTI.ColumnIndex
@@ -546,7 +546,7 @@ Partial Public Class frm_Main
     '-------------------------------- 保存・終了 ----------------------------------------------------
 
     ' 追加・修正・削除の行を TC_Task に保存する（チェックで誤りのある行はそのまま残す）
-    Private Function prc_TC_Task_Save() As Boolean
+    Private Function fnc_TC_Task_Save() As Boolean
         Dim is_Save_Error As Boolean = False
         For i = dgv_Task.RowCount - 1 To 0 Step -1
             dgv_myRow = i
@@ -616,7 +616,7 @@ Partial Public Class frm_Main
 
     Private Sub frm_Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If is_Running Then prc_Watch_Stop()     ' 計測中のタスクを止めて記録する
-        If Not prc_TC_Task_Save() Then         ' 誤りのある行を直せるよう終了しない
+        If Not fnc_TC_Task_Save() Then         ' 誤りのある行を直せるよう終了しない
             e.Cancel = True
             Exit Sub
         End If

@@ -630,7 +630,7 @@ Public Class frm_Schedule
 
     ''' <summary>
     ''' Places the input form beside the clicked row. Example: row 3 gives (3 + 2) × 22 = 110
-    ''' pixels. Rows 8 and up reach 220 and are clamped to 200. x_Area_Screen holds the client
+    ''' pixels. Rows 8 and up reach 220 and are clamped to 200. y_Area_Client holds the client
     ''' height. With a 1080-pixel screen and a 241-pixel client height, a form top below 584 puts
     ''' the input form at 720.
     ''' </summary>
@@ -638,7 +638,7 @@ Public Class frm_Schedule
 
         ' 位置の調整
 
-        Dim x_Area_Screen As Integer
+        Dim y_Area_Client As Integer
         Dim y_Area_Screen As Integer
         Dim x_Area_Input As Integer
         Dim y_Area_Input As Integer
@@ -655,9 +655,9 @@ Public Class frm_Schedule
         y_Area_Input = Me.Location.Y + 68 + y_Offset
 
         y_Area_Screen = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height
-        x_Area_Screen = Int(Me.ClientSize.Height)
+        y_Area_Client = Me.ClientSize.Height
 
-        If Me.Location.Y > y_Area_Screen - x_Area_Screen - 255 Then
+        If Me.Location.Y > y_Area_Screen - y_Area_Client - 255 Then
             y_Area_Input = y_Area_Screen - 360
         End If
 
@@ -1351,7 +1351,7 @@ Public Class frm_Schedule
             db_Com = New OleDbCommand(str_SQL, frm_Main.db_Connect)
 
             ' パラメータ指定
-            db_Com.Parameters.Add("@UserID", OleDbType.Integer, 10).Value = int_PKY
+            db_Com.Parameters.Add("@PKY", OleDbType.Integer, 10).Value = int_PKY
 
             ' 削除実行
             db_Com.ExecuteNonQuery()
@@ -1434,9 +1434,9 @@ Public Class frm_Schedule
                     db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = frm_Main.str_UserID
 
                     If IsDBNull(dgv_Schedule.Item(2, int_Row)) OrElse dgv_Schedule.Item(2, int_Row).Value.ToString() = "" Then
-                        db_Com.Parameters.Add("@ScheduleIDName", OleDbType.WChar, 255).Value = ""
+                        db_Com.Parameters.Add("@ScheduleName", OleDbType.WChar, 255).Value = ""
                     Else
-                        db_Com.Parameters.Add("@ScheduleIDName", OleDbType.WChar, 255).Value = dgv_Schedule.Item(2, int_Row).Value.ToString
+                        db_Com.Parameters.Add("@ScheduleName", OleDbType.WChar, 255).Value = dgv_Schedule.Item(2, int_Row).Value.ToString
                     End If
 
                     If IsDBNull(dgv_Schedule.Item(3, int_Row)) OrElse dgv_Schedule.Item(3, int_Row).Value.ToString() = "" Then
@@ -1460,7 +1460,7 @@ Public Class frm_Schedule
                     If IsDBNull(dgv_Schedule.Item(6, int_Row)) OrElse dgv_Schedule.Item(6, int_Row).Value.ToString() = "" Then
                         db_Com.Parameters.Add("@E_Time", OleDbType.WChar, 5).Value = ""
                     Else
-                        db_Com.Parameters.Add("@E_Timel", OleDbType.WChar, 5).Value = dgv_Schedule.Item(6, int_Row).Value.ToString
+                        db_Com.Parameters.Add("@E_Time", OleDbType.WChar, 5).Value = dgv_Schedule.Item(6, int_Row).Value.ToString
                     End If
 
                     If IsDBNull(dgv_Schedule.Item(7, int_Row)) OrElse dgv_Schedule.Item(7, int_Row).Value.ToString() = "" Then

@@ -144,7 +144,7 @@ Public Class frm_Setting
 
     End Sub
 
-    Private Sub frm_Main_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+    Private Sub frm_Setting_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         ' Save and Cancel set this flag before Me.Close, so the prompt appears only when the
         ' window is closed some other way.
         If bln_Setting_終了する Then
@@ -582,7 +582,7 @@ Public Class frm_Setting
 
         'ショートカットリンクを作成する
         If bln_Statup_Yes Then
-            pcr_Create_ShortCut()
+            prc_Create_ShortCut()
         Else
             ' Deleting is skipped when no shortcut exists, so turning the option off twice does
             ' not throw.
@@ -593,7 +593,7 @@ Public Class frm_Setting
 
     End Sub
 
-    Private Sub pcr_Create_ShortCut()
+    Private Sub prc_Create_ShortCut()
 
         Dim objShell As IWshRuntimeLibrary.WshShellClass
         Dim objShortcut As IWshRuntimeLibrary.IWshShortcut
@@ -654,7 +654,7 @@ Public Class frm_Setting
         End If
     End Sub
 
-    Private Sub tbx_Delete_Days_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbx_Elapse_Days.KeyPress
+    Private Sub tbx_Elapse_Days_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbx_Elapse_Days.KeyPress
         If e.KeyChar = CChar(vbBack) Then
             Exit Sub
         ElseIf e.KeyChar < "0"c Or e.KeyChar > "9"c Then
