@@ -203,7 +203,7 @@ Public Class cls_Registry
 
                 ' For example, the defaults give "試用者 さんの TaskClock   ver. " followed by the
                 ' stored version.
-                My.Forms.frm_Main.Text = CStr(.regkey.GetValue("UserName") & " さんの TaskClock   ver. " & .regkey.GetValue("Version"))
+                My.Forms.frm_Main.Text = .regkey.GetValue("UserName") & " さんの TaskClock   ver. " & .regkey.GetValue("Version")
 
                 '　レジストリを閉じる
                 .regkey.Close()

@@ -167,7 +167,7 @@ Public Class frm_Chart_Setting
         ' Shifts the index up by one, so the first item "60 分" (index 0) hits Case 1 and gives 60,
         ' and index 5 ("10,080 分") hits Case 6 and gives 10080. Case 0 is reached only when
         ' nothing is selected (index -1), which also gives 60.
-        Select Case Me.cbx_AxisY_Interval.SelectedIndex - (-1)
+        Select Case Me.cbx_AxisY_Interval.SelectedIndex + 1
             Case 0
                 frm_Log_Display.Chart1.ChartAreas(0).AxisY.Interval = 60
             Case 1

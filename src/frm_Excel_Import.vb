@@ -451,7 +451,7 @@ Public Class frm_Excel_Import
         sheet_excel.Cells.SpecialCells(Microsoft.Office.Interop.Excel.XlCellType.xlCellTypeLastCell).Select()
         ' The last cell can lie below the data when empty rows still carry formatting. Those rows
         ' come through as all "" and fail the required-field check on import.
-        Cnt = app_excel.ActiveCell.Row.ToString
+        Cnt = app_excel.ActiveCell.Row
 
         '*************************************
         '　Excel シートについて繰り返す

@@ -556,9 +556,9 @@ Public Class frm_Setting
         Dim db_Com As New OleDbCommand(str_SQL, db_Connect)
         db_Com.Parameters.Add("@UserID", OleDbType.WChar, 10).Value = frm_Main.str_UserID
         db_Com.Parameters.Add("@Set_Name", OleDbType.WChar, 30).Value = "Schedule_Display"
-        Dim temp_int As Integer = CStr(db_Com.ExecuteScalar)
+        Dim int_Count As Integer = db_Com.ExecuteScalar
 
-        If temp_int < 1 Then
+        If int_Count < 1 Then
             ' INSERT
             str_SQL = "Insert Into TC_Setting VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
             db_Com = New OleDbCommand(str_SQL, db_Connect)
